@@ -35,6 +35,7 @@ Public Class cltRatioWithReduce
         _outputValue = _inputValue * Convert.ToDouble(Decimal.Divide(nudNumerator.Value, nudDenominator.Value))
         ' Converts back to MHz at six decimals to match the spinner's DecimalPlaces.
         nudFout.Value = CType((_outputValue / 1000000).ToString("f6"), Decimal)
+        RaiseEvent ChangedOutputFrequencyValue()
     End Sub
 
     Private Sub btnUpdateRatio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalRatio.Click
@@ -50,6 +51,7 @@ Public Class cltRatioWithReduce
         ' These keep the rounded Hz values, so the properties report this calculation.
         _outputValue = OutputVal
         _inputValue = InputVal
+        RaiseEvent ChangedOutputFrequencyValue()
     End Sub
 
     Private Sub ctlRatioWithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

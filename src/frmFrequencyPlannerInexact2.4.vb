@@ -137,7 +137,7 @@ Partial Public Class frmFrequencyPlannerInexact2
         End If
 
     End Sub
-    Private Sub CtlRatioOut2_ChangedOutputFrequencyValue() Handles CtlRatioOut2.ChangedOutputFrequencyValueEvent
+    Private Sub CtlRatioOut2_ChangedOutputFrequencyValue() Handles CtlRatioOut2.ChangedOutputFrequencyValue
         If cbxEnableFSYNC.Checked Then
             CtlNCLSFsyncWithMath1.CKOUT2 = CtlRatioOut2.OutputFrequencyHz
         Else
