@@ -30,6 +30,18 @@ Namespace FrequencyPlanner
         Public Const F3_MAX_NARROWBAND_HZ As Long = 2000000
         Public Const F3_MIN_WIDEBAND_HZ As Long = 10000000
 
+        ''' <summary>
+        ''' The loop bandwidths a narrowband (f3 below F3_MIN_WIDEBAND_HZ) and a wideband loop can
+        ''' take. BWSEL value k sets the bandwidth to f3 / 2^(k + 1); the register takes k from 0 to
+        ''' BWSEL_REG_MAX, the two three-level BWSEL pins from 0 to BWSEL_PINS_MAX.
+        ''' </summary>
+        Public Const LOOP_BW_MIN_NARROWBAND_HZ As Long = 60
+        Public Const LOOP_BW_MAX_NARROWBAND_HZ As Long = 8400
+        Public Const LOOP_BW_MIN_WIDEBAND_HZ As Long = 30000
+        Public Const LOOP_BW_MAX_WIDEBAND_HZ As Long = 1300000
+        Public Const BWSEL_REG_MAX As Integer = 15
+        Public Const BWSEL_PINS_MAX As Integer = 8
+
     End Class
 
 End Namespace
