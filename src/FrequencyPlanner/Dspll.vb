@@ -29,6 +29,7 @@ Namespace FrequencyPlanner
         Public Const F3_MIN_NARROWBAND_HZ As Long = 2000
         Public Const F3_MAX_NARROWBAND_HZ As Long = 2000000
         Public Const F3_MIN_WIDEBAND_HZ As Long = 10000000
+        Public Const F3_MAX_WIDEBAND_HZ As Long = 157500000
 
         ''' <summary>
         ''' The loop bandwidths a narrowband (f3 below F3_MIN_WIDEBAND_HZ) and a wideband loop can
