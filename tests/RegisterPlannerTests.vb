@@ -43,6 +43,199 @@ Public Class RegisterPlannerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub InexactPlanIsChosenFromTheTableAndSavedAsCsv()
+        Dim main As frmMain = ShowMain(ChipTypeOption.Si5338A)
+        Dim csv As String = IO.Path.GetTempFileName()
+        Try
+            Dim rows, uniqueRows As Integer
+            Dim lines() As String = Nothing
+            WithDialog(Of frmFrequencyPlannerInexact2)(AddressOf main.btnPlanner.PerformClick,
+                Sub(dlg)
+                    Assert.True(dlg.cbxForceInexact.Visible)
+                    dlg.cbxForceInexact.Checked = True
+                    SetCkin1(dlg.ctlFreqs, 19.44D, 1000, 999)
+                    dlg.btnNextConfiguration.PerformClick()
+                    Assert.True(dlg.pSearchRefinements.Visible)
+                    dlg.cbxEnableUniqueFosc.Checked = True
+                    dlg.btnNextSearch.PerformClick()
+                    uniqueRows = CType(dlg.dgPlans.DataSource, DataTable).Rows.Count
+                    dlg.btnBackPlans.PerformClick()
+                    dlg.cbxEnableUniqueFosc.Checked = False
+                    dlg.btnNextSearch.PerformClick()
+                    Dim table As DataTable = CType(dlg.dgPlans.DataSource, DataTable)
+                    rows = table.Rows.Count
+                    Assert.Equal("-0.024414", CStr(table.Rows(0)(2)).Trim())
+                    Assert.Equal(CDec(rows), dlg.nudChoice.Maximum)
+                    ' Save writes the list the form holds; the file dialog itself is modal.
+                    Dim answers As FrequencyPlanListInexact = CType(GetType(frmFrequencyPlannerInexact2).GetField("_answers",
+                        Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg), FrequencyPlanListInexact)
+                    answers.SaveToCSVFile(csv)
+                    lines = IO.File.ReadAllLines(csv)
+                    dlg.nudChoice.Value = 2
+                    dlg.btnNextPlans.PerformClick()
+                    Assert.Equal(answers.Item(1).N31, CLng(dlg.CtlN31.N3))
+                    dlg.btnNextN3.PerformClick()
+                    Assert.Equal(answers.Item(1).NC1_LS, CLng(dlg.CtlNC1LS.LowSpeedDivider))
+                    dlg.btnNextNCLS.PerformClick()
+                    Assert.True(dlg.pResults.Visible)
+                    dlg.btnOk.PerformClick()
+                End Sub)
+            Assert.Equal(25, rows)
+            Assert.Equal(14, uniqueRows)
+            Assert.Equal(rows + 1, lines.Length)
+            Assert.StartsWith("CKIN1 (Hz),Desired CKOUT1 (Hz),Actual CKOUT1 (Hz),Error (ppm),f3 (Hz)", lines(0))
+            Assert.StartsWith("19440000,19459459.459,19459458.984,-0.024414,20250,4981621500,256,8,32,246006,", lines(1))
+            Assert.Contains("Inexact Mode Details:", main.rtbPlan.Text)
+            Assert.Contains("Error between Actual and Desired CKOUT1 Frequency: -0.024414 ppm", main.rtbPlan.Text)
+            Assert.Contains("Part Number: Si5338AC-C-GQ", main.rtbPlan.Text)
+        Finally
+            main.Close()
+            IO.File.Delete(csv)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FrameSyncPlanTakesFsOutFromCkout2AndCkin3And4FromTheirRates()
+        Dim main As frmMain = ShowMain(ChipTypeOption.Si5351A)
+        Try
+            WithDialog(Of frmFrequencyPlannerInexact2)(AddressOf main.btnPlanner.PerformClick,
+                Sub(dlg)
+                    Assert.True(dlg.cbxEnableFSYNC.Visible)
+                    dlg.cbxEnableFSYNC.Checked = True
+                    SetCkin1(dlg.ctlFreqs, 19.44D, 8, 1)
+                    dlg.btnNextConfiguration.PerformClick()
+                    dlg.btnNextInputs.PerformClick()
+                    dlg.CtlRatioOut2.nudDenominator.Value = 4
+                    dlg.CtlNCLSFsyncWithMath1.LowSpeedDivider = 4860
+                    dlg.btnNextOutputs.PerformClick()
+                    Assert.True(dlg.pCkinrate.Visible)
+                    dlg.ckinrate3.cbxCkinrate.SelectedIndex = 3
+                    dlg.btnNextCkinrate.PerformClick()
+                    Assert.True(dlg.pResults.Visible)
+                    Assert.Contains("FS_OUT: 0.008000", dlg.rtbAnswer.Text)
+                    dlg.btnOk.PerformClick()
+                End Sub)
+            For Each line As String In {"CKOUT2: 38.880000", "FS_OUT to CKOUT2: 1 / 4860", "FS_OUT: 0.008000", "NC5_LS: 4860",
+                                        "CKIN3: 0.064000", "CKIN4: 0.008000", "CLKIN3RATE: Divide by 8", "CLKIN4RATE: Divide by 1"}
+                Assert.Contains(line, main.rtbPlan.Text)
+            Next
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FreeRunOptionOfTheInexactPathMakesCkin2TheXaxbInput()
+        Dim main As frmMain = ShowMain(ChipTypeOption.Si5340)
+        Try
+            WithDialog(Of frmFrequencyPlannerInexact2)(AddressOf main.btnPlanner.PerformClick,
+                Sub(dlg)
+                    dlg.cbxForceInexact.Checked = True
+                    SetCkin1(dlg.ctlFreqs, 19.44D, 1000, 999)
+                    dlg.btnNextConfiguration.PerformClick()
+                    dlg.cbxEnableFreeRunMode.Checked = True
+                    dlg.btnNextSearch.PerformClick()
+                    dlg.btnNextPlans.PerformClick()
+                    Assert.True(dlg.lblFreeRunNote.Visible)
+                    ' Row 1 has f3 = 20250 Hz: N32 = Round(114.285 MHz / f3) = 5644.
+                    dlg.CtlN32.N3 = 5644
+                    dlg.btnNextN3.PerformClick()
+                    dlg.btnNextNCLS.PerformClick()
+                    dlg.btnOk.PerformClick()
+                End Sub)
+            Assert.Contains("Free Run Mode Enabled (FREE_RUN_EN = 1)", main.rtbPlan.Text)
+            Assert.Contains("XA-XB Frequency: 114.291000 MHz", main.rtbPlan.Text)
+            Assert.Contains("N32: 5644", main.rtbPlan.Text)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RatioWithNoExactPlanOnAChipWithoutInexactShowsTheNoPlanText()
+        Dim main As frmMain = ShowMain(ChipTypeOption.Si5338)
+        Try
+            WithDialog(Of frmFrequencyPlannerInexact2)(AddressOf main.btnPlanner.PerformClick,
+                Sub(dlg)
+                    Assert.False(dlg.cbxForceInexact.Visible)
+                    SetCkin1(dlg.ctlFreqs, 19.44D, 999983, 999979)
+                    dlg.btnNextConfiguration.PerformClick()
+                    dlg.btnNextInputs.PerformClick()
+                    dlg.btnNextOutputs.PerformClick()
+                    Assert.True(dlg.pResults.Visible)
+                    Assert.StartsWith("No answer is available for the provided inputs.", dlg.rtbAnswer.Text)
+                    Assert.Contains("The lower bound for F3 is 2 kHz", dlg.rtbAnswer.Text)
+                    Assert.False(dlg.btnOk.Enabled)
+                    dlg.btnCancel3.PerformClick()
+                End Sub)
+            Assert.Equal("", main.rtbPlan.Text)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RangeGivesEachChipItsBandsLimits()
+        Assert.True(New Range(ChipTypeOption.Si5338).UseNarrowband)
+        Assert.True(New Range(ChipTypeOption.Si5341).UseNarrowband)
+        Assert.False(New Range(ChipTypeOption.Si5367).UseNarrowband)
+
+        Assert.True(Range.IsValidInputFrequency(ChipTypeOption.Si5338, False, 2000).isFine)
+        Assert.True(Range.IsValidInputFrequency(ChipTypeOption.Si5338, False, 710000000).isFine)
+        Dim low As Status = Range.IsValidInputFrequency(ChipTypeOption.Si5338, False, 1999)
+        Assert.False(low.isFine)
+        Assert.Equal("must be between 0.002 and 710 MHz", low.Feedback)
+        Assert.Equal("must be between 10 and 710 MHz", Range.IsValidInputFrequency(ChipTypeOption.Si5367, False, 5000000).Feedback)
+        Assert.True(Range.IsValidInputFrequency(ChipTypeOption.Si5367, True, 5000000).isFine)
+
+        Assert.True(Range.IsValidOutputFrequency(ChipTypeOption.Si5338, False, False, 1417500000).isFine)
+        Assert.Equal("must be between 0.002 and 1417.5 MHz", Range.IsValidOutputFrequency(ChipTypeOption.Si5338, False, False, 1417500001).Feedback)
+        Assert.False(Range.IsValidOutputFrequency(ChipTypeOption.Si5367, False, False, 8000).isFine)
+        Assert.True(Range.IsValidOutputFrequency(ChipTypeOption.Si5367, False, True, 8000).isFine)
+    End Sub
+
+    <Fact>
+    Public Sub InexactSearchKeepsThePpmLimitAndF3FloorSmallestErrorFirst()
+        Dim search As New FrequencyPlanInexact()
+        Try
+            FrequencyPlanInexact.MAXIMUM_FOUT_ERROR_PPM = 5
+            FrequencyPlanInexact.MINIMUM_F3_LIMIT_HZ = 16000
+            Dim desired As Double = 19440000.0 * 999983 / 999979
+            Dim plans As FrequencyPlanListInexact = search.GetFrequencyPlans(19440000, 999983, 999979)
+            Assert.Equal(FrequencyPlanInexact.MAX_PLANS, plans.Count)
+            Dim lastError As Double = 0
+            For i As Integer = 0 To plans.Count - 1
+                Dim p As FrequencyPlanValuesInexact = plans.Item(i)
+                Assert.Equal(19440000L, p.f3 * p.N31)
+                Assert.InRange(p.f3, 16000L, Dspll.F3_MAX_NARROWBAND_HZ)
+                Assert.Equal(p.fosc, p.f3 * p.N2)
+                Assert.InRange(p.fosc, Dspll.FOSC_MIN_HZ, Dspll.FOSC_MAX_HZ)
+                Assert.Equal(p.N1, p.N1_HS * p.NC1_LS)
+                Assert.True(p.NC1_LS = 1 OrElse p.NC1_LS Mod 2 = 0)
+                Assert.Equal(p.N2, p.N2_HS * p.N2_LS)
+                Assert.Equal(0L, p.N2_LS Mod 2)
+                Assert.Equal(p.fosc / p.N1, p.foutActual, 6)
+                Assert.Equal((p.foutActual - desired) / desired * 1000000.0, p.foutError, 9)
+                Assert.InRange(Math.Abs(p.foutError), lastError, 5)
+                lastError = Math.Abs(p.foutError)
+            Next
+
+            ' Unique fosc: the first (smallest error) plan of each fosc.
+            Dim unique As FrequencyPlanListInexact = search.GetUniqueFoscValues(plans)
+            Dim firsts = Enumerable.Range(0, plans.Count).Select(Function(i) plans.Item(i)).GroupBy(Function(p) p.fosc).Select(Function(g) g.First()).ToList()
+            Assert.Equal(firsts, Enumerable.Range(0, unique.Count).Select(Function(i) unique.Item(i)).ToList())
+
+            FrequencyPlanInexact.MINIMUM_F3_LIMIT_HZ = 100000
+            FrequencyPlanInexact.MAXIMUM_FOUT_ERROR_PPM = 0.001
+            Dim narrow As FrequencyPlanListInexact = search.GetFrequencyPlans(19440000, 999983, 999979)
+            Assert.True(Enumerable.Range(0, narrow.Count).All(Function(i) narrow.Item(i).f3 >= 100000 AndAlso Math.Abs(narrow.Item(i).foutError) <= 0.001))
+        Finally
+            FrequencyPlanInexact.MAXIMUM_FOUT_ERROR_PPM = 1
+            FrequencyPlanInexact.MINIMUM_F3_LIMIT_HZ = 16000
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Checks a plan against the DSPLL model: f3, fosc, the dividers' ranges and every clock.
     ''' </summary>
