@@ -22,8 +22,8 @@ Namespace FrequencyPlanner
             FREQ_BAND3
         End Enum
 
-        Friend Shared ReadOnly BAND_LOW_HZ() As Long = {163000000, 109000000, 55000000, 37000000}
-        Friend Shared ReadOnly BAND_HIGH_HZ() As Long = {180000000, 125500000, 61000000, 41000000}
+        Private Shared ReadOnly BAND_LOW_HZ() As Long = {163000000, 109000000, 55000000, 37000000}
+        Private Shared ReadOnly BAND_HIGH_HZ() As Long = {180000000, 125500000, 61000000, 41000000}
 
         Public Function GetFrequencyPlans(ByVal xaxbHz As Long, ByVal fin As Long, ByVal numerator As Long, ByVal denominator As Long) As FrequencyPlanListFreeRun
             Return Evaluate(ExactPlans(fin, numerator, denominator), New Long() {xaxbHz}, fin, numerator, denominator)
