@@ -2,7 +2,7 @@ Namespace PrecisionClock
 
     ''' <summary>
     ''' The register settings of the register-controlled chips, by the names of the chip
-    ''' descriptions.
+    ''' descriptions (src/Data/RegisterSettings.csv).
     ''' </summary>
     Public Enum PrecisionClockSettingType
         XAXB_EXTCLK_EN
@@ -16,6 +16,23 @@ Namespace PrecisionClock
         CKOUT5_EN
         CKOUT5_OE
         BWSEL_REG
+        NARROWBAND_EN
+        FREE_RUN_EN
+        CK_CONFIG_REG
+        N1_HS
+        NC1_LS
+        NC2_LS
+        NC3_LS
+        NC4_LS
+        NC5_LS
+        N2_HS
+        N2_LS
+        N31
+        N32
+        N33
+        N34
+        CLKIN3RATE
+        CLKIN4RATE
     End Enum
 
 End Namespace
