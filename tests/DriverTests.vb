@@ -103,3 +103,59 @@ Public Class DriverTests
     End Sub
 
 End Class
+
+Public Class PinDriverTests
+
+    Private Shared Function CpldByte(ByVal register As Integer) As Byte
+        Return New PrecisionClockEVB.CPLD().ReadRegister(register)
+    End Function
+
+    <Fact>
+    Public Sub PinsAreTwoBitCpldFieldsAndSelectTheirTableSetting()
+        Dim pins As New PrecisionClkPin()
+        pins.Open(True, ChipTypeOption.Si5368, DriverTests.SERIAL)
+        pins.WriteRegister(5, 0)
+        pins.SetPin("FRQSEL3", "H")
+        pins.SetPin("FRQSEL0", "M")
+        Assert.Equal(&H81, CpldByte(5))
+        Assert.Equal("H", pins.GetPinAsString("FRQSEL3"))
+        pins.SetBWSEL(5)
+        Assert.Equal("MH", pins.GetPinAsString("BWSEL1") & pins.GetPinAsString("BWSEL0"))
+        Assert.Throws(Of ArgumentException)(Sub() pins.SetPin("FRQSEL3", "X"))
+        Assert.Throws(Of ArgumentException)(Function() pins.GetPinDescription("CK_CONF"))
+        Assert.False(pins.IsFsyncEnabled)
+
+        ' Every setting of the wideband table comes back from its pins.
+        Dim table As New FrequencyPlanPin(False)
+        For Each type As FrequencyPlanPin.FrequencyTypeOption In [Enum].GetValues(GetType(FrequencyPlanPin.FrequencyTypeOption))
+            For Each fin As Long In table.GetInputFreqs(type)
+                For Each entry As FrequencyPlanValuesPin In table.GetEntries(type, fin, False)
+                    pins.SetFrequencies(entry)
+                    Assert.Equal(entry.settingNumber, pins.GetFrequencies().settingNumber)
+                Next
+            Next
+        Next
+
+        ' LMK04828 has the frame-sync pin and the narrowband table.
+        pins.Open(False, ChipTypeOption.LMK04828, "")
+        Dim fsyncPlan As FrequencyPlanValuesPin = New FrequencyPlanPin(True).GetEntry("LLLM", "L", True)
+        pins.SetFrequencies(fsyncPlan)
+        Assert.True(pins.IsFsyncEnabled)
+        Assert.True(pins.IsNarrowband)
+        Assert.Equal(fsyncPlan.fsyncout, pins.GetFrequencies().fsyncout)
+    End Sub
+
+    <Fact>
+    Public Sub Si5316KeepsTheCkinLastSetWhileItLiesInThePinsBand()
+        Dim pins As New PrecisionClkPin()
+        pins.Open(False, ChipTypeOption.Si5316, "")
+        pins.SetFrequencies(New FrequencyPlanSi5316().FindSolution(160000000))
+        Assert.Equal(160000000L, pins.GetFrequenciesSi5316().fin)
+        pins.SetPin("FRQSEL1", "L")
+        pins.SetPin("FRQSEL0", "M")
+        Assert.Equal(FrequencyPlanSi5316.NominalInputHz("LM"), pins.GetFrequenciesSi5316().fin)
+        pins.SetPin("FRQSEL1", "H")
+        Assert.Throws(Of InvalidOperationException)(Function() pins.GetFrequenciesSi5316())
+    End Sub
+
+End Class

@@ -113,8 +113,11 @@ Namespace PrecisionClock
         ''' The table entry the FRQSEL, FRQTBL and CK_CONF pins select.
         ''' </summary>
         Public Function GetFrequencies() As FrequencyPlanValuesPin
-            Dim table As Object = New FrequencyPlanPin(_chipType = ChipTypeOption.CDCM6208 Or _chipType = ChipTypeOption.LMK04828)
-            Return table.GetEntry(Me.FrqselPins(), Me.GetPinAsString("FRQTBL"), Me.IsFsyncEnabled)
+            Dim frqsel As String = Me.FrqselPins()
+            Dim frqtbl As String = Me.GetPinAsString("FRQTBL")
+            Dim plan As FrequencyPlanValuesPin = New FrequencyPlanPin(Me.UsesNarrowbandTable).GetEntry(frqsel, frqtbl, Me.IsFsyncEnabled)
+            If plan Is Nothing Then Throw New InvalidOperationException("No " & _chipType.ToString() & " setting has FRQSEL = " & frqsel & " and FRQTBL = " & frqtbl & ".")
+            Return plan
         End Function
 
         ''' <summary>
@@ -132,12 +135,10 @@ Namespace PrecisionClock
         ''' </summary>
         Public Function GetFrequenciesSi5316() As FrequencyPlanValuesSi5316
             Dim frqsel As String = Me.FrqselPins()
-            Dim planner As New FrequencyPlanSi5316()
-            If _si5316Ckin > 0 Then
-                Dim plan As FrequencyPlanValuesSi5316 = planner.FindSolution(_si5316Ckin)
-                If plan.FRQSEL = frqsel Then Return plan
-            End If
-            Throw New NotImplementedException("band centre")
+            Dim band As Integer = Array.IndexOf(FrequencyPlanSi5316.BAND_FRQSEL, frqsel)
+            If band < 0 Then Throw New InvalidOperationException("FRQSEL = " & frqsel & " selects no Si5316 band.")
+            Dim inBand As Boolean = _si5316Ckin >= FrequencyPlanSi5316.BAND_MIN_HZ(band) AndAlso _si5316Ckin <= FrequencyPlanSi5316.BAND_MAX_HZ(band)
+            Return New FrequencyPlanSi5316().FindSolution(If(inBand, _si5316Ckin, FrequencyPlanSi5316.NominalInputHz(frqsel)))
         End Function
 
         ''' <summary>
@@ -157,9 +158,18 @@ Namespace PrecisionClock
             End Get
         End Property
 
+        ''' <summary>
+        ''' The Si5316's loop and the settings of the narrowband frequency table are narrowband.
+        ''' </summary>
         Public ReadOnly Property IsNarrowband() As Boolean
             Get
-                Throw New NotImplementedException("narrowband")
+                Return _chipType = ChipTypeOption.Si5316 OrElse Me.UsesNarrowbandTable
+            End Get
+        End Property
+
+        Private ReadOnly Property UsesNarrowbandTable() As Boolean
+            Get
+                Return _chipType = ChipTypeOption.CDCM6208 OrElse _chipType = ChipTypeOption.LMK04828
             End Get
         End Property
 
