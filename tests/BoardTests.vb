@@ -22,12 +22,14 @@ Public Class BoardTests
     End Function
 
     ''' <summary>
-    ''' The planner's plan text (up to its loop bandwidths) shows again in the text read back.
+    ''' The planner's plan text (up to its part number or loop bandwidths) shows again in the text read back.
     ''' </summary>
     Private Shared Sub AssertReadBackShowsThePlan(ByVal main As frmMain)
         Dim parts() As String = main.rtbPlan.Text.Split({"Read back from the device"}, StringSplitOptions.None)
         Assert.True(parts.Length = 2, main.rtbPlan.Text & main.txtMessages.Text)
-        Assert.Contains(parts(0).Substring(0, parts(0).IndexOf("Available Loop Bandwidths")), parts(1))
+        Dim planEnd As Integer = parts(0).IndexOf("Part Number")
+        If planEnd < 0 Then planEnd = parts(0).IndexOf("Available Loop Bandwidths")
+        Assert.Contains(parts(0).Substring(0, planEnd), parts(1))
     End Sub
 
     <Fact>
@@ -120,8 +122,25 @@ Public Class BoardTests
     End Sub
 
     <Fact>
-    Public Sub PinAndSi5316PlannersSendTheirPlansAndReadThemBack()
-        Dim main As frmMain = Connect(ChipTypeOption.Si5368, "Si531668")
+    Public Sub EachPlannerSendsItsPlanAndReadsItBack()
+        Dim main As frmMain = Connect(ChipTypeOption.Si5338, "Si53796")
+        Try
+            WithDialog(Of frmFrequencyPlannerInexact2)(AddressOf main.btnPlanner.PerformClick,
+                Sub(dlg)
+                    RegisterPlannerTests.SetCkin1(dlg.ctlFreqs, 19.44D, 8, 1)
+                    dlg.btnNextConfiguration.PerformClick()
+                    dlg.CtlRatioIn2.nudDenominator.Value = 2
+                    dlg.btnNextInputs.PerformClick()
+                    dlg.CtlRatioOut2.nudDenominator.Value = 4
+                    dlg.btnNextOutputs.PerformClick()
+                    dlg.btnOk.PerformClick()
+                End Sub)
+            AssertReadBackShowsThePlan(main)
+            Assert.Contains("Part Number: Si5338C-C-GQ", main.rtbPlan.Text.Split({"Read back"}, StringSplitOptions.None)(1))
+        Finally
+            main.Close()
+        End Try
+        main = Connect(ChipTypeOption.Si5368, "Si531668")
         Try
             WithDialog(Of frmFrequencyPlannerPin)(AddressOf main.btnPlannerPin.PerformClick,
                 Sub(dlg)

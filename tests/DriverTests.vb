@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Text
-Imports PrecisionClockMgr.ChipConfiguration
 
 ''' <summary>
 ''' The chip driver's rules: register bit fields, a plan's round trip through the registers, the
@@ -156,6 +155,45 @@ Public Class PinDriverTests
         Assert.Equal(FrequencyPlanSi5316.NominalInputHz("LM"), pins.GetFrequenciesSi5316().fin)
         pins.SetPin("FRQSEL1", "H")
         Assert.Throws(Of InvalidOperationException)(Function() pins.GetFrequenciesSi5316())
+    End Sub
+
+End Class
+
+Public Class GlueTests
+
+    <Fact>
+    Public Sub GlueSkipsWritesWhileUpdatesAreOffAndReportsFailures()
+        Dim glue As New Glue()
+        Dim messages As New List(Of String)
+        AddHandler glue.CreatedErrorMsg, Sub(m, ex) messages.Add(m & " " & ex.GetType().Name)
+        Dim updates As Integer = 0
+        AddHandler glue.UpdatedSetting, Sub(t, v) updates += 1
+        glue.SetChipType(ChipTypeOption.Si5338)
+
+        ' Updates off: no board is asked and nothing is written.
+        Assert.Equal(Glue.EVBStatusType.EverythingIsFine, glue.CheckEVBConnectivity("NOBOARD"))
+        glue.Open(False, True)
+        glue.WriteSetting(PrecisionClockSettingType.BWSEL_REG, 9, False)
+        Assert.Equal(4, glue.ReadSetting(PrecisionClockSettingType.BWSEL_REG, True))
+        Assert.Equal(1, updates)
+
+        ' Updates on: a value with no room and a pin the chip lacks are reported, or thrown.
+        glue.allowUpdate = True
+        glue.WriteSetting(PrecisionClockSettingType.N1_HS, 16, True)
+        glue.WriteSettingPin("FRQSEL0", "L", True)
+        Assert.Throws(Of ArgumentOutOfRangeException)(Sub() glue.WriteSetting(PrecisionClockSettingType.N1_HS, 16, False))
+
+        ' No board answers: a read reports and gives 0, the CPLD and the device fail their checks.
+        glue.Open(True, False)
+        Assert.Equal(0, glue.ReadSetting(PrecisionClockSettingType.BWSEL_REG, False))
+        Assert.False(glue.ConfigureCPLD())
+        Assert.False(glue.CheckDeviceControl())
+        Assert.Throws(Of MCUInterface.CommunicationException)(Function() glue.ReadStatusRegisters())
+        Assert.Equal({"Error writing the register-based setting to the device. Setting = N1_HS ArgumentOutOfRangeException",
+                      "Error writing the pin-based setting to the device. Setting = FRQSEL0 ArgumentException",
+                      "Error reading the register-based setting from the device. Setting = BWSEL_REG CommunicationException",
+                      "Cannot verify the connection with the EVB or the device. CommunicationException",
+                      "Cannot verify the actual clock device. CommunicationException"}, messages.ToArray())
     End Sub
 
 End Class
