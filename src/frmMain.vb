@@ -191,7 +191,7 @@ Public Class frmMain
                 AddHandler check.CheckedChanged, Sub() Me.WriteSetting(type, If(check.Checked, 1, 0))
                 Me.AddControl(_settingControls, type, check)
             Next
-            Dim freeRun As New LEDControl()
+            Dim freeRun As New LEDControl() With {.LEDType = LEDControl.LEDColorType.YellowGray}
             board.LoadControl(PrecisionClockSettingType.FREE_RUN_EN, freeRun)
             AddHandler freeRun.LEDClickedEvent, Sub(s, ev) Me.WriteSetting(PrecisionClockSettingType.FREE_RUN_EN, If(freeRun.LEDIsOn, 1, 0))
             Me.AddControl(_settingControls, PrecisionClockSettingType.FREE_RUN_EN, freeRun)
@@ -206,7 +206,7 @@ Public Class frmMain
                 Me.AddControl(_pinControls, pin, combo)
             Next
         End If
-        Dim reset As New LEDControl()
+        Dim reset As New LEDControl() With {.LEDType = LEDControl.LEDColorType.YellowGray}
         board.LoadControlPin("RSTb", reset)
         AddHandler reset.LEDClickedEvent, Sub(s, ev) Me.WriteSettingPin("RSTb", If(reset.LEDIsOn, "1", "0"))
         Me.AddControl(_pinControls, "RSTb", reset)
