@@ -137,6 +137,25 @@ Public Class BoardTests
                 End Sub)
             AssertReadBackShowsThePlan(main)
             Assert.Contains("Part Number: Si5338C-C-GQ", main.rtbPlan.Text.Split({"Read back"}, StringSplitOptions.None)(1))
+
+            ' Free run: the chip counts CKIN2, the XA-XB input, so only the planner's lines are compared.
+            WithDialog(Of frmFrequencyPlannerFreeRun2)(AddressOf main.btnPlannerFreeRun.PerformClick,
+                Sub(dlg)
+                    RegisterPlannerTests.SetCkin1(dlg.ctlFreqs, 19.44D, 8, 1)
+                    dlg.rbXAXBRange.Checked = True
+                    dlg.cbxFreqRange.SelectedIndex = 1
+                    dlg.btnNextConfiguration.PerformClick()
+                    dlg.btnNextSearch.PerformClick()
+                    dlg.btnNextPlans.PerformClick()
+                    dlg.btnNextN3.PerformClick()
+                    dlg.btnNextNCLS.PerformClick()
+                    dlg.btnOk.PerformClick()
+                End Sub)
+            Dim parts() As String = main.rtbPlan.Text.Split({"Read back from the device"}, StringSplitOptions.None)
+            For Each line As String In parts(0).Substring(0, parts(0).IndexOf("Part Number")).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+                Assert.Contains(line & vbCrLf, parts(1))
+            Next
+            Assert.Contains("Free Run Mode Enabled (FREE_RUN_EN = 1)" & vbCrLf & "  XA-XB Frequency: ", parts(1))
         Finally
             main.Close()
         End Try
