@@ -155,7 +155,11 @@ Public Class frmMain
     ''' Hands the planner's plan to Glue, sends it to the chip and adds the plan read back from it.
     ''' </summary>
     Private Sub SendPlan(ByVal handOff As Action, ByVal finHz As Long)
-        If Not _opened OrElse board.CurrentChipType <> Me.ChipType Then Return
+        If Not _opened Then Return
+        If board.CurrentChipType <> Me.ChipType Then
+            Me.ShowMessage("The plan is for a " & Me.ChipType.ToString() & "; connect one to send it.")
+            Return
+        End If
         Try
             handOff()
             board.SetFreqPlanInDevice()
