@@ -89,7 +89,7 @@ Namespace FrequencyPlanner
             For hs As Long = Dspll.HS_DIVIDER_MAX To Dspll.HS_DIVIDER_MIN Step -1
                 If n Mod hs <> 0 Then Continue For
                 Dim ls As Long = n \ hs
-                If If(isN1, FrequencyPlanMultiple.IsOutputDivider(ls), ls Mod 2 = 0 AndAlso ls <= Dspll.LS_DIVIDER_MAX) Then Return hs
+                If If(isN1, FrequencyPlanMultiple.IsOutputDivider(ls), FrequencyPlanMultiple.IsFeedbackDivider(ls)) Then Return hs
             Next
             Return 0
         End Function

@@ -83,7 +83,7 @@ Namespace FrequencyPlanner
                 If Not outputsFit Then Continue For
 
                 For n2hs As Long = Dspll.HS_DIVIDER_MAX To Dspll.HS_DIVIDER_MIN Step -1
-                    If n2 Mod n2hs <> 0 OrElse (n2 \ n2hs) Mod 2 <> 0 OrElse n2 \ n2hs > Dspll.LS_DIVIDER_MAX Then Continue For
+                    If n2 Mod n2hs <> 0 OrElse Not IsFeedbackDivider(n2 \ n2hs) Then Continue For
                     Dim p As New FrequencyPlanValuesM()
                     p.f3 = f3
                     p.fosc = f3 * n2
@@ -126,6 +126,13 @@ Namespace FrequencyPlanner
         ''' </summary>
         Friend Shared Function IsOutputDivider(ByVal n As Long) As Boolean
             Return n = 1 OrElse (n > 0 AndAlso n Mod 2 = 0 AndAlso n <= Dspll.LS_DIVIDER_MAX)
+        End Function
+
+        ''' <summary>
+        ''' N2_LS is even, up to 2^20.
+        ''' </summary>
+        Friend Shared Function IsFeedbackDivider(ByVal n As Long) As Boolean
+            Return n > 0 AndAlso n Mod 2 = 0 AndAlso n <= Dspll.LS_DIVIDER_MAX
         End Function
 
         ''' <summary>

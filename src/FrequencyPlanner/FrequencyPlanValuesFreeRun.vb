@@ -24,24 +24,7 @@ Namespace FrequencyPlanner
     End Class
 
     Public Class FrequencyPlanListFreeRun
-
-        Private ReadOnly _plans As New List(Of FrequencyPlanValuesFreeRun)
-
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return _plans.Count
-            End Get
-        End Property
-
-        Public ReadOnly Property Item(ByVal index As Integer) As FrequencyPlanValuesFreeRun
-            Get
-                Return _plans(index)
-            End Get
-        End Property
-
-        Public Sub Add(ByVal plan As FrequencyPlanValuesFreeRun)
-            _plans.Add(plan)
-        End Sub
+        Inherits FrequencyPlanList(Of FrequencyPlanValuesFreeRun)
 
         ''' <summary>
         ''' One line a plan, after a header line, in the order of the list.

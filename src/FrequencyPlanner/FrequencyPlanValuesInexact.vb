@@ -21,24 +21,7 @@ Namespace FrequencyPlanner
     End Class
 
     Public Class FrequencyPlanListInexact
-
-        Private ReadOnly _plans As New List(Of FrequencyPlanValuesInexact)
-
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return _plans.Count
-            End Get
-        End Property
-
-        Public ReadOnly Property Item(ByVal index As Integer) As FrequencyPlanValuesInexact
-            Get
-                Return _plans(index)
-            End Get
-        End Property
-
-        Public Sub Add(ByVal plan As FrequencyPlanValuesInexact)
-            _plans.Add(plan)
-        End Sub
+        Inherits FrequencyPlanList(Of FrequencyPlanValuesInexact)
 
         ''' <summary>
         ''' One line a plan, after a header line, in the order of the list.

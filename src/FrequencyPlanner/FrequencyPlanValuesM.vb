@@ -25,9 +25,12 @@ Namespace FrequencyPlanner
 
     End Class
 
-    Public Class FrequencyPlanListM
+    ''' <summary>
+    ''' A list of plans, in the order they were added.
+    ''' </summary>
+    Public Class FrequencyPlanList(Of T)
 
-        Private ReadOnly _plans As New List(Of FrequencyPlanValuesM)
+        Protected ReadOnly _plans As New List(Of T)
 
         Public ReadOnly Property Count() As Integer
             Get
@@ -35,15 +38,20 @@ Namespace FrequencyPlanner
             End Get
         End Property
 
-        Public ReadOnly Property Item(ByVal index As Integer) As FrequencyPlanValuesM
+        Public ReadOnly Property Item(ByVal index As Integer) As T
             Get
                 Return _plans(index)
             End Get
         End Property
 
-        Public Sub Add(ByVal plan As FrequencyPlanValuesM)
+        Public Sub Add(ByVal plan As T)
             _plans.Add(plan)
         End Sub
+
+    End Class
+
+    Public Class FrequencyPlanListM
+        Inherits FrequencyPlanList(Of FrequencyPlanValuesM)
 
         ''' <summary>
         ''' A stable sort: plans with the same f3 keep the order in which they were found.

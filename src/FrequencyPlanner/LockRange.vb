@@ -38,13 +38,18 @@ Namespace FrequencyPlanner
         End Function
 
         Public Function FindRange(ByVal plan As FrequencyPlanValuesPin) As String
-            Return "Lock Range (MHz)" & vbCrLf & Line("CKIN", plan.N3, plan.N2_HS * plan.N2_LS) &
-                   Line("CKOUT", 1, plan.N1_HS * plan.NC_LS) & vbCrLf
+            Return OneInOneOut(plan.N3, plan.N2_HS * plan.N2_LS, plan.N1_HS * plan.NC_LS)
         End Function
 
         Public Function FindRange(ByVal plan As FrequencyPlanValuesSi5316) As String
-            Return "Lock Range (MHz)" & vbCrLf & Line("CKIN", plan.N3, plan.N2_HS * plan.N2_LS) &
-                   Line("CKOUT", 1, plan.N1_HS * plan.NC_LS) & vbCrLf
+            Return OneInOneOut(plan.N3, plan.N2_HS * plan.N2_LS, plan.N1_HS * plan.NC_LS)
+        End Function
+
+        ''' <summary>
+        ''' The ranges of a plan whose every output runs at one frequency.
+        ''' </summary>
+        Private Shared Function OneInOneOut(ByVal n3 As Long, ByVal n2 As Long, ByVal n1 As Long) As String
+            Return "Lock Range (MHz)" & vbCrLf & Line("CKIN", n3, n2) & Line("CKOUT", 1, n1) & vbCrLf
         End Function
 
         ''' <summary>
