@@ -35,7 +35,7 @@ Public Class frmMain
                                 board.inputCount = dlg.CountInput
                                 board.outputCount = dlg.CountOutput
                                 board.useFsync = dlg.UseFsync
-                            End Sub, dlg.PlanAnswer.fin1)
+                            End Sub, dlg.PlanAnswer.fin1, board.DeviceHasRegisters, "chip with registers")
             End If
         End Using
     End Sub
@@ -54,7 +54,7 @@ Public Class frmMain
                                 board.inputCount = dlg.CountInput
                                 board.outputCount = dlg.CountOutput
                                 board.useFsync = False
-                            End Sub, dlg.PlanAnswer.fin1)
+                            End Sub, dlg.PlanAnswer.fin1, board.DeviceHasRegisters, "chip with registers")
             End If
         End Using
     End Sub
@@ -75,7 +75,7 @@ Public Class frmMain
                                 board.inputCount = dlg.CountInput
                                 board.outputCount = dlg.CountOutput
                                 board.useFsync = dlg.UseFsync
-                            End Sub, dlg.PlanAnswer.fin)
+                            End Sub, dlg.PlanAnswer.fin, Not board.DeviceHasRegisters AndAlso board.CurrentChipType <> ChipTypeOption.Si5316, "pin chip other than the Si5316")
             End If
         End Using
     End Sub
@@ -88,7 +88,7 @@ Public Class frmMain
                 Me.SendPlan(Sub()
                                 board.planAnswerSi5316 = dlg.PlanAnswer
                                 board.planAnswerBW = dlg.LoopBandwidthAnswer
-                            End Sub, dlg.PlanAnswer.fin)
+                            End Sub, dlg.PlanAnswer.fin, board.CurrentChipType = ChipTypeOption.Si5316, "Si5316")
             End If
         End Using
     End Sub
@@ -139,6 +139,7 @@ Public Class frmMain
             End If
             board.WritePinAndRegDefaults()
             _opened = True
+            Me.chkCSOutputEnable_CheckedChanged(chkCSOutputEnable, EventArgs.Empty)
             Me.ShowBoard()
             Me.LoadSettingsPanel()
         Catch ex As Exception
@@ -152,12 +153,13 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Hands the planner's plan to Glue, sends it to the chip and adds the plan read back from it.
+    ''' Hands the planner's plan to Glue, sends it to the chip and adds the plan read back from it,
+    ''' when the chip connected is the one chosen and takes a plan of the planner's kind.
     ''' </summary>
-    Private Sub SendPlan(ByVal handOff As Action, ByVal finHz As Long)
+    Private Sub SendPlan(ByVal handOff As Action, ByVal finHz As Long, ByVal takesPlan As Boolean, ByVal kind As String)
         If Not _opened Then Return
-        If board.CurrentChipType <> Me.ChipType Then
-            Me.ShowMessage("The plan is for a " & Me.ChipType.ToString() & "; connect one to send it.")
+        If board.CurrentChipType <> Me.ChipType OrElse Not takesPlan Then
+            Me.ShowMessage("The plan is for a " & If(takesPlan, Me.ChipType.ToString(), kind) & "; connect one to send it.")
             Return
         End If
         Try

@@ -190,6 +190,33 @@ Public Class BoardTests
     End Sub
 
     <Fact>
+    Public Sub APlanForAnotherKindOfChipIsNotSent()
+        Dim main As frmMain = Connect(ChipTypeOption.Si5338, "Si53796")
+        Try
+            Dim chip() As Byte = Enumerable.Range(0, 256).Select(Function(a) DriverTests.BoardByte(a)).ToArray()
+            Dim pins() As Byte = Enumerable.Range(0, 16).Select(Function(r) Cpld(r)).ToArray()
+            WithDialog(Of frmFrequencyPlannerSi5316)(AddressOf main.btnPlannerSi5316.PerformClick,
+                Sub(dlg)
+                    dlg.btnNext1.PerformClick()
+                    dlg.btnOk.PerformClick()
+                End Sub)
+            WithDialog(Of frmFrequencyPlannerPin)(AddressOf main.btnPlannerPin.PerformClick,
+                Sub(dlg)
+                    dlg.btnNextConfig.PerformClick()
+                    dlg.btnNextIn.PerformClick()
+                    dlg.btnNextOut.PerformClick()
+                    dlg.btnOk.PerformClick()
+                End Sub)
+            Assert.Equal("The plan is for a Si5316; connect one to send it." & vbCrLf &
+                         "The plan is for a pin chip other than the Si5316; connect one to send it." & vbCrLf, main.txtMessages.Text)
+            Assert.Equal(chip, Enumerable.Range(0, 256).Select(Function(a) DriverTests.BoardByte(a)).ToArray())
+            Assert.Equal(pins, Enumerable.Range(0, 16).Select(Function(r) Cpld(r)).ToArray())
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SettingsAndPinsShowChangeReadBackWriteAllResetStatusAndCsOutputs()
         Dim main As frmMain = Connect(ChipTypeOption.Si5338, "Si53796")
         Try
@@ -217,6 +244,9 @@ Public Class BoardTests
             main.chkCSOutputEnable.Checked = True
             Assert.Equal("Autosel set to manual: True", main.lblAutosel.Text)
             Assert.Equal(&H14, Cpld(7) And &H3C)
+            main.btnConnect.PerformClick()
+            Assert.Equal(&H14, Cpld(7) And &H3C)
+            Assert.Equal("Autosel set to manual: True", main.lblAutosel.Text)
         Finally
             main.Close()
         End Try
