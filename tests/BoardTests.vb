@@ -164,6 +164,7 @@ Public Class BoardTests
             WithDialog(Of frmFrequencyPlannerPin)(AddressOf main.btnPlannerPin.PerformClick,
                 Sub(dlg)
                     dlg.rbSonet.Checked = True
+                    dlg.cbxEnableFSYNC.Checked = True
                     dlg.btnNextConfig.PerformClick()
                     dlg.btnNextIn.PerformClick()
                     dlg.btnNextOut.PerformClick()
@@ -171,6 +172,7 @@ Public Class BoardTests
                 End Sub)
             AssertReadBackShowsThePlan(main)
             Assert.Contains("Lock Range (MHz)", main.rtbPlan.Text.Split({"Read back"}, StringSplitOptions.None)(1))
+            Assert.Contains("Frame sync: True", main.lblBoard.Text)
         Finally
             main.Close()
         End Try

@@ -121,8 +121,6 @@ Public Class PinDriverTests
         pins.SetBWSEL(5)
         Assert.Equal("MH", pins.GetPinAsString("BWSEL1") & pins.GetPinAsString("BWSEL0"))
         Assert.Throws(Of ArgumentException)(Sub() pins.SetPin("FRQSEL3", "X"))
-        Assert.Throws(Of ArgumentException)(Function() pins.GetPinDescription("CK_CONF"))
-        Assert.False(pins.IsFsyncEnabled)
 
         ' Every setting of the wideband table comes back from its pins.
         Dim table As New FrequencyPlanPin(False)
@@ -134,6 +132,9 @@ Public Class PinDriverTests
                 Next
             Next
         Next
+        Assert.False(pins.IsFsyncEnabled)
+        pins.SetFrequencies(table.GetEntry("LLLM", "L", True))
+        Assert.True(pins.GetFrequencies().useFSYNC)
 
         ' LMK04828 has the frame-sync pin and the narrowband table.
         pins.Open(False, ChipTypeOption.LMK04828, "")
@@ -155,6 +156,7 @@ Public Class PinDriverTests
         Assert.Equal(FrequencyPlanSi5316.NominalInputHz("LM"), pins.GetFrequenciesSi5316().fin)
         pins.SetPin("FRQSEL1", "H")
         Assert.Throws(Of InvalidOperationException)(Function() pins.GetFrequenciesSi5316())
+        Assert.Throws(Of ArgumentException)(Function() pins.GetPinDescription("FRQSEL2"))
     End Sub
 
 End Class
@@ -180,6 +182,7 @@ Public Class GlueTests
         ' Updates on: a value with no room and a pin the chip lacks are reported, or thrown.
         glue.allowUpdate = True
         glue.WriteSetting(PrecisionClockSettingType.N1_HS, 16, True)
+        Assert.Equal(4, glue.ReadSetting(PrecisionClockSettingType.N1_HS, True))
         glue.WriteSettingPin("FRQSEL0", "L", True)
         Assert.Throws(Of ArgumentOutOfRangeException)(Sub() glue.WriteSetting(PrecisionClockSettingType.N1_HS, 16, False))
 

@@ -20,7 +20,10 @@ Namespace FrequencyPlanner
         Friend Const MAX_PLANS As Integer = 1000
 
         Public Function GetFrequencyPlans(ByVal fin As Long, ByVal numerator As Long, ByVal denominator As Long) As FrequencyPlanListInexact
+            ' found holds fewer than 2 x MAX_PLANS plans: at that count it keeps its MAX_PLANS best,
+            ' and a plan no better than the last of those could no longer be listed.
             Dim found As New List(Of FrequencyPlanValuesInexact)
+            Dim worst As Double = Double.MaxValue
             Dim desired As Double = fin * CDbl(numerator) / denominator
             Dim low As Double = desired * (1 - MAXIMUM_FOUT_ERROR_PPM / 1000000.0)
             Dim high As Double = desired * (1 + MAXIMUM_FOUT_ERROR_PPM / 1000000.0)
@@ -45,7 +48,7 @@ Namespace FrequencyPlanner
                         p.foutUser = desired
                         p.foutActual = f3 * CDbl(n2) / n1
                         p.foutError = (p.foutActual - desired) / desired * 1000000.0
-                        If Math.Abs(p.foutError) > MAXIMUM_FOUT_ERROR_PPM Then Continue For
+                        If Math.Abs(p.foutError) > MAXIMUM_FOUT_ERROR_PPM OrElse Math.Abs(p.foutError) >= worst Then Continue For
                         p.f3 = f3
                         p.fosc = f3 * n2
                         p.N1 = n1
@@ -58,6 +61,10 @@ Namespace FrequencyPlanner
                         p.numerator = numerator \ g
                         p.denominator = denominator \ g
                         found.Add(p)
+                        If found.Count = 2 * MAX_PLANS Then
+                            found = found.OrderBy(Function(x) Math.Abs(x.foutError)).Take(MAX_PLANS).ToList()
+                            worst = Math.Abs(found(MAX_PLANS - 1).foutError)
+                        End If
                     Next
                 Next
             Next

@@ -57,10 +57,11 @@ Namespace PrecisionClock
 
         ''' <summary>
         ''' Writes the register code value into the setting's fields, its low bits into the last
-        ''' field; the other bits of each register stay.
+        ''' field; the other bits of each register stay. A value the fields cannot hold writes nothing.
         ''' </summary>
         Public Sub WriteSetting(ByVal settingType As PrecisionClockSettingType, ByVal value As ULong)
             Dim fields As List(Of ChipConfiguration.registerType) = _settings(settingType.ToString()).registers
+            If (value >> fields.Sum(Function(f) f.highBit - f.lowBit + 1)) <> 0 Then Throw New ArgumentOutOfRangeException("value", settingType.ToString() & " has no room for the value.")
             For i As Integer = fields.Count - 1 To 0 Step -1
                 Dim f As ChipConfiguration.registerType = fields(i)
                 Dim width As Integer = f.highBit - f.lowBit + 1
@@ -69,7 +70,6 @@ Namespace PrecisionClock
                 Me.WriteRegister(f.addr, CByte((Me.ReadRegister(f.addr) And Not mask) Or bits))
                 value >>= width
             Next
-            If value <> 0 Then Throw New ArgumentOutOfRangeException("value", settingType.ToString() & " has no room for the value.")
         End Sub
 
         ''' <summary>
