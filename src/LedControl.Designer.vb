@@ -7,6 +7,9 @@ Partial Public Class LEDControl
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
+            For Each bmp As Bitmap In _ledOn.Concat(_ledOff)
+                bmp.Dispose()
+            Next
         End If
         MyBase.Dispose(disposing)
     End Sub

@@ -51,9 +51,9 @@ Partial Public Class ctlCkinWithRateAndFsout
 
     Sub SetFsout(ByVal fsout As Int64)
         _fsOut = fsout
-        _inputFreqHz = _fsOut
+        _inputFreqHz = CType(cbxCkinrate.SelectedItem, Int64) * _fsOut
         tbxFsout.Text = (fsout / (1000 * 1000)).ToString("f6")
-        Me.tbxCkin.Text = Me.tbxFsout.Text
+        Me.tbxCkin.Text = (_inputFreqHz / (1000 * 1000)).ToString("f6")
     End Sub
 
     ''' <summary>

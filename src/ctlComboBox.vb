@@ -81,9 +81,13 @@ Partial Public Class ctlComboBox
             Return Me.ComboBox1.SelectedIndex
         End Get
         Set(ByVal Index As Integer)
-            Me.ComboBox1.SelectedIndex = Index
-            ' Raised on every set, including sets from code, not only on a user selection.
-            RaiseEvent Selected_Index_Changed()
+            ' Raised once on every set, including sets from code, not only on a user selection. A
+            ' new index raises it through ComboBox1_SelectedIndexChanged, which sets it again.
+            If Me.ComboBox1.SelectedIndex <> Index Then
+                Me.ComboBox1.SelectedIndex = Index
+            Else
+                RaiseEvent Selected_Index_Changed()
+            End If
         End Set
     End Property
 

@@ -2,7 +2,7 @@ Public Class ctlN3WithMath
     Private _ckinFrequency As Long
     Private _ckinMode As CKINModeType
     Private _ckinName As String
-    Private _f3Frequency As Long
+    Private _f3Frequency As Long = 16000
     Private _N3Name As String
     Public Enum CKINModeType
         N31
@@ -24,8 +24,7 @@ Public Class ctlN3WithMath
 
     End Sub
     Private Sub ctlRatioWithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Load sets f3 to 16000 Hz, replacing any value given through F3_Hz before Load runs.
-        _f3Frequency = 16000
+        ' f3 starts at 16000 Hz; a value given through F3_Hz before Load runs is kept.
         UpdateLabels()
         ChangeCkinFreq()
     End Sub

@@ -18,14 +18,15 @@ Partial Public Class ctlNCLSFsyncWithMath
 
     Private Sub ChangeCkoutFreq()
 
-        ' Only 1 or an even divider is used. An odd value is raised by one or clamped to Maximum.
+        ' Only 1 or an even divider is used. An odd value is raised by one, or lowered by one at the
+        ' odd Maximum.
         ' That assignment raises ValueChanged, which redoes the math, so this pass stops here.
         If (Me.nudNC_LS.Value <> 1) And _
             (Me.nudNC_LS.Value Mod 2 <> 0) Then
             If nudNC_LS.Value + 1 <= nudNC_LS.Maximum Then
                 nudNC_LS.Value = nudNC_LS.Value + 1
             Else
-                nudNC_LS.Value = nudNC_LS.Maximum
+                nudNC_LS.Value = nudNC_LS.Maximum - 1
             End If
             Exit Sub
         End If

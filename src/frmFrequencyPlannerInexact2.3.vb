@@ -480,8 +480,9 @@ Partial Public Class frmFrequencyPlannerInexact2
 
 
         Me.rtbAnswer.Text &= _inexactModeDetails
-        ' Cleared so Back from Results does not jump to the Outputs panel of the exact path.
+        ' Cleared so Back from Results does not jump to the Outputs or Ckinrate panel.
         _cameFromExactMode = False
+        _cameFromCkinrate = False
         Me.MakePanelVisible(PanelOption.Results)
 
     End Sub
@@ -600,7 +601,7 @@ Partial Public Class frmFrequencyPlannerInexact2
 
                 ' Checked before any panel changes or result text, so a rejected plan leaves the
                 ' wizard on the Outputs panel with OK unchanged.
-                If (cbxEnableFSYNC.Checked) And (_planAnswer.NC5_LS > (2 ^ 20 - 1)) Then
+                If (cbxEnableFSYNC.Checked) And (_planAnswer.NC5_LS > (2 ^ 19 - 1)) Then
                     MsgBox("NC5_LS is out of range. NC5_LS when using frame sync mode (CK_CONFIG_REG = 1) is limited to 19 bits. attempted value = 0x" & _planAnswer.NC5_LS.ToString("X") & "Please contact BradeVan for assistance.")
                     Exit Sub
                 End If

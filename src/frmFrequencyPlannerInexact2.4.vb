@@ -39,7 +39,7 @@ Partial Public Class frmFrequencyPlannerInexact2
         CtlN31.N3 = _answers.Item(_selected).N31
 
         ' Example: a 19.44 MHz input with f3 = 2 MHz gives 9.72, which rounds to N3 = 10.
-        CtlN32.N3 = SetN3(CtlRatioIn2.OutputFrequencyHz, _answers.Item(_selected).f3)
+        If nudCountInput.Value > 1 Then CtlN32.N3 = SetN3(CtlRatioIn2.OutputFrequencyHz, _answers.Item(_selected).f3)
         CtlN33.N3 = SetN3(CtlRatioIn3.OutputFrequencyHz, _answers.Item(_selected).f3)
         CtlN34.N3 = SetN3(CtlRatioIn4.OutputFrequencyHz, _answers.Item(_selected).f3)
 
@@ -97,6 +97,7 @@ Partial Public Class frmFrequencyPlannerInexact2
         If cbxEnableFSYNC.Checked Then
             CtlRatioOut5.InputName = "CKOUT2"
             CtlRatioOut5.OutputName = "FS_OUT"
+            CtlRatioOut5.InputFrequencyHz = CtlRatioOut2.OutputFrequencyHz
             If _chipType = ChipTypeOption.ADCLK946 Or _chipType = ChipTypeOption.ADF41020 Then
                 nudCountInput.Value = 4
                 nudCountOutput.Value = 5
@@ -106,6 +107,7 @@ Partial Public Class frmFrequencyPlannerInexact2
         Else
             CtlRatioOut5.InputName = "CKOUT1"
             CtlRatioOut5.OutputName = "CKOUT5"
+            CtlRatioOut5.InputFrequencyHz = ctlFreqs.OutputFrequencyHz
             ' Unchecking re-enables the counts but leaves the values that FSYNC forced.
             nudCountInput.Enabled = True
             nudCountOutput.Enabled = True
@@ -140,6 +142,7 @@ Partial Public Class frmFrequencyPlannerInexact2
     Private Sub CtlRatioOut2_ChangedOutputFrequencyValue() Handles CtlRatioOut2.ChangedOutputFrequencyValue
         If cbxEnableFSYNC.Checked Then
             CtlNCLSFsyncWithMath1.CKOUT2 = CtlRatioOut2.OutputFrequencyHz
+            CtlRatioOut5.InputFrequencyHz = CtlRatioOut2.OutputFrequencyHz
         Else
             ' With FSYNC off, output 5 is re-fed from ctlFreqs so it never keeps a stale CKOUT2
             ' value.

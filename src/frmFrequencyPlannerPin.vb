@@ -270,6 +270,7 @@ Public Class frmFrequencyPlannerPin
     Private Sub btnNextOut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNextOut.Click
 
         rtbAnswer.Text = ""
+        btnOk.Enabled = False
 
         'get selection information
         _planAnswer = CType(_freqPlans(lbxOutputFreqs.SelectedIndex), FrequencyPlanner.FrequencyPlanValuesPin)

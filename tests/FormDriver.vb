@@ -26,6 +26,26 @@ Public Module FormDriver
     End Sub
 
     ''' <summary>
+    ''' Clicks a button whose handler may show a message box, closes the box and tells whether one
+    ''' was shown.
+    ''' </summary>
+    Public Function ShowsMessage(ByVal click As Action) As Boolean
+        Dim shown As Boolean = False
+        Dim timer As New Timer() With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim box As Form = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name.StartsWith("MessageBox"))
+                If box Is Nothing Then Return
+                shown = True
+                box.Close()
+            End Sub
+        timer.Start()
+        click()
+        timer.Dispose()
+        Return shown
+    End Function
+
+    ''' <summary>
     ''' A main form, shown, with the chip type chosen.
     ''' </summary>
     Public Function ShowMain(ByVal chip As ChipTypeOption) As frmMain

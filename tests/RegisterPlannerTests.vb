@@ -106,11 +106,21 @@ Public Class RegisterPlannerTests
                     SetCkin1(dlg.ctlFreqs, 19.44D, 8, 1)
                     dlg.btnNextConfiguration.PerformClick()
                     dlg.btnNextInputs.PerformClick()
+                    ' CKOUT2 = 1244.16 MHz over 600000 is a valid FS_OUT, but NC5_LS is limited to 19 bits.
+                    dlg.CtlRatioOut2.nudNumerator.Value = 8
+                    dlg.CtlNCLSFsyncWithMath1.LowSpeedDivider = 600000
+                    Assert.True(ShowsMessage(AddressOf dlg.btnNextOutputs.PerformClick))
+                    Assert.True(dlg.pOutputs.Visible)
+                    dlg.CtlRatioOut2.nudNumerator.Value = 1
                     dlg.CtlRatioOut2.nudDenominator.Value = 4
                     dlg.CtlNCLSFsyncWithMath1.LowSpeedDivider = 4860
                     dlg.btnNextOutputs.PerformClick()
                     Assert.True(dlg.pCkinrate.Visible)
                     dlg.ckinrate3.cbxCkinrate.SelectedIndex = 3
+                    ' Back and Next again keep CKIN3 at its rate times FS_OUT.
+                    dlg.btnBackCkinrate.PerformClick()
+                    dlg.btnNextOutputs.PerformClick()
+                    Assert.Equal("0.064000", dlg.ckinrate3.tbxCkin.Text)
                     dlg.btnNextCkinrate.PerformClick()
                     Assert.True(dlg.pResults.Visible)
                     Assert.Contains("FS_OUT: 0.008000", dlg.rtbAnswer.Text)
@@ -149,6 +159,26 @@ Public Class RegisterPlannerTests
             Assert.Contains("N32: 5644", main.rtbPlan.Text)
         Finally
             main.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The planners give the N3 controls a plan's f3 on the plans panel, which on Windows can come
+    ''' before the control on the hidden N3 panel loads.
+    ''' </summary>
+    <Fact>
+    Public Sub N3ControlKeepsAnF3GivenBeforeItLoads()
+        Dim host As New Form()
+        Dim n3 As New ctlN3WithMath()
+        n3.F3_Hz = 20250
+        n3.N3 = 5644
+        host.Controls.Add(n3)
+        Try
+            host.Show()
+            Assert.Equal(114291000L, n3.CKIN_Hz)
+            Assert.Equal("0.020250", n3.tbxF3.Text)
+        Finally
+            host.Close()
         End Try
     End Sub
 
