@@ -57,9 +57,9 @@ Partial Public Class LEDControl
 
     Private Sub SetImage()
         If Me._isOn Then
-            Me.pbxLed.Image = Me._ledOn(CByte(Me._ledType))
+            Me.pbxLed.Image = Me._ledOn(Me._ledType)
         Else
-            Me.pbxLed.Image = Me._ledOff(CByte(Me._ledType))
+            Me.pbxLed.Image = Me._ledOff(Me._ledType)
         End If
     End Sub
 

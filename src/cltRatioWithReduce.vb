@@ -54,7 +54,7 @@ Public Class cltRatioWithReduce
         RaiseEvent ChangedOutputFrequencyValue()
     End Sub
 
-    Private Sub ctlRatioWithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub cltRatioWithReduce_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RatioReset()
         _inputValue = 19440000
         _outputValue = 19440000
@@ -68,13 +68,13 @@ Public Class cltRatioWithReduce
     ''' <summary>
     ''' Enter on any ratio or input spinner recomputes the output.
     ''' </summary>
-    Private Sub keydowneventhandler(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudNumerator.KeyUp, nudDenominator.KeyUp, nudFin.KeyUp
+    Private Sub ratioOrFin_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudNumerator.KeyUp, nudDenominator.KeyUp, nudFin.KeyUp
         If (e.KeyData = Keys.Enter) Then
             btnCalculateOutput_Click(sender, e)
         End If
     End Sub
 
-    Private Sub keydowneventhandler2(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudFout.KeyUp
+    Private Sub nudFout_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudFout.KeyUp
         If (e.KeyData = Keys.Enter) Then
             btnUpdateRatio_Click(sender, e)
         End If

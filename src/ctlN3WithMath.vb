@@ -19,11 +19,11 @@ Public Class ctlN3WithMath
         ' The Long times Decimal product is narrowed back to Long; both factors are whole numbers,
         ' so nothing is rounded. With f3 = 16000 Hz and N3 = 1, CKIN is 16000 Hz and shows as
         ' "0.016000".
-        _ckinFrequency = (_F3Frequency * (nudN3.Value))
+        _ckinFrequency = (_f3Frequency * (nudN3.Value))
         tbxCKIN.Text = (_ckinFrequency / 1000000.0).ToString("f6")
 
     End Sub
-    Private Sub ctlRatioWithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ctlN3WithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' f3 starts at 16000 Hz; a value given through F3_Hz before Load runs is kept.
         UpdateLabels()
         ChangeCkinFreq()
@@ -32,7 +32,7 @@ Public Class ctlN3WithMath
     ''' <summary>
     ''' Enter only refreshes the CKIN display and does not raise ChangedN3Value.
     ''' </summary>
-    Private Sub keydowneventhandler(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudN3.KeyUp
+    Private Sub nudN3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudN3.KeyUp
         If (e.KeyData = Keys.Enter) Then
             ChangeCkinFreq()
         End If
@@ -41,7 +41,7 @@ Public Class ctlN3WithMath
     ''' <summary>
     ''' Leave also runs this, so hosts can receive ChangedN3Value when N3 has not changed.
     ''' </summary>
-    Private Sub ratio_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudN3.Leave, nudN3.ValueChanged
+    Private Sub nudN3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudN3.Leave, nudN3.ValueChanged
         ChangeCkinFreq()
         RaiseEvent ChangedN3Value()
     End Sub
@@ -51,7 +51,7 @@ Public Class ctlN3WithMath
     ''' <remarks></remarks>
     Private Sub UpdateLabels()
         ' A new field starts as N31, its zero value.
-        Select Case _CkinMode
+        Select Case _ckinMode
             Case CKINModeType.N31
                 _N3Name = "N31"
                 _ckinName = "CKIN1 (MHz)"
@@ -67,7 +67,7 @@ Public Class ctlN3WithMath
         End Select
         lblCkin.Text = _ckinName
         lblN3.Text = _N3Name
-        tbxF3.Text = (_F3Frequency / 1000000.0).ToString("f6")
+        tbxF3.Text = (_f3Frequency / 1000000.0).ToString("f6")
 
     End Sub
     ''' <summary>
@@ -89,7 +89,7 @@ Public Class ctlN3WithMath
     ''' <remarks></remarks>
     Public Property CKINMode() As CKINModeType
         Get
-            Return _CKINMode
+            Return _ckinMode
         End Get
         Set(ByVal value As CKINModeType)
             _ckinMode = value

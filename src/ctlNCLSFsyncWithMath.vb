@@ -30,9 +30,7 @@ Partial Public Class ctlNCLSFsyncWithMath
             End If
             Exit Sub
         End If
-        Dim tmp As Double   'to be brute in the formatting, cast this into a temp var.
-        tmp = _ckout2 / (1000 * 1000)
-        Me.tbxCkout2.Text = tmp.ToString("f6")
+        Me.tbxCkout2.Text = (_ckout2 / (1000 * 1000)).ToString("f6")
         Me._LS = nudNC_LS.Value
         ' / yields a Double that is rounded into Integer. For example, 155,520,000 / 4 gives
         ' 38,880,000 Hz.
@@ -40,11 +38,11 @@ Partial Public Class ctlNCLSFsyncWithMath
         Me.tbxFsout.Text = (_fout / (1000 * 1000)).ToString("f6")
     End Sub
 
-    Private Sub ctlRatioWithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ctlNCLSFsyncWithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.ChangeCkoutFreq()
     End Sub
 
-    Private Sub keydowneventhandler(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudNC_LS.KeyUp
+    Private Sub nudNC_LS_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudNC_LS.KeyUp
         If e.KeyData = Windows.Forms.Keys.Enter Then
             Me.ChangeCkoutFreq()
         End If
@@ -53,7 +51,7 @@ Partial Public Class ctlNCLSFsyncWithMath
     ''' <summary>
     ''' Leave is handled too, so the event is raised even when the value did not change.
     ''' </summary>
-    Private Sub ratio_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNC_LS.Leave, nudNC_LS.ValueChanged
+    Private Sub nudNC_LS_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNC_LS.Leave, nudNC_LS.ValueChanged
         Me.ChangeCkoutFreq()
         RaiseEvent ChangedLSValueEvent()
     End Sub
@@ -96,7 +94,7 @@ Partial Public Class ctlNCLSFsyncWithMath
         Set(ByVal Value As Integer)
             ' A value outside 1 to 1048575 throws. An unchanged value raises no ValueChanged, so
             ' the math is rerun here.
-            nudNC_LS.Value = CType(Value, Decimal)
+            nudNC_LS.Value = Value
             Me.ChangeCkoutFreq()
         End Set
     End Property

@@ -108,7 +108,7 @@ Public Class ctlNCLSWithMath
 
 #End Region
 
-    Private Sub ctlRatioWithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ctlNCLSWithMath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         UpdateLabels()
 
@@ -146,7 +146,7 @@ Public Class ctlNCLSWithMath
 
     End Sub
 
-    Private Sub keydowneventhandler(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudNC_LS.KeyUp
+    Private Sub nudNC_LS_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudNC_LS.KeyUp
         If e.KeyData = Keys.Enter Then
             ChangeCkoutFreq()
         End If
@@ -155,7 +155,7 @@ Public Class ctlNCLSWithMath
     ''' <summary>
     ''' Leave fires even when the value is unchanged, so the host can be notified with no edit.
     ''' </summary>
-    Private Sub ratio_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNC_LS.Leave, nudNC_LS.ValueChanged
+    Private Sub nudNC_LS_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNC_LS.Leave, nudNC_LS.ValueChanged
         ChangeCkoutFreq()
 
         RaiseEvent ChangedLSValueEvent()

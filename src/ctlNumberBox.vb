@@ -14,7 +14,7 @@ Public Class ctlNumberBox
     ''' Enter raises the event even when the value has not changed. One edit can notify several
     ''' times (Enter, ValueChanged, Leave), so handlers must tolerate repeats.
     ''' </summary>
-    Private Sub NumericUpDown_KeyUp1(sender As Object, e As KeyEventArgs) Handles NumericUpDown.KeyUp
+    Private Sub NumericUpDown_KeyUp(sender As Object, e As KeyEventArgs) Handles NumericUpDown.KeyUp
         If e.KeyCode = Keys.Return Then
             RaiseEvent ControlValueChangedEvent()
         End If

@@ -107,7 +107,7 @@ Public Class ctlRatioWithMath
         Me.UpdateLabels()
     End Sub
 
-    Private Sub keydowneventhandler(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudDenominator.KeyUp, nudNumerator.KeyUp
+    Private Sub ratio_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudDenominator.KeyUp, nudNumerator.KeyUp
         If e.KeyData = Keys.Enter Then ChangeOutputFreq()
     End Sub
 
