@@ -84,9 +84,9 @@ Public Class Glue
 
                 ' Getf3dbItem is in Hz, and dividing by 1000 gives kHz. For example, 120000 prints
                 ' as "120.00".
-                Dim bw_Hz As Double = values.Getf3dbItem(i) / 1000
+                Dim bw_kHz As Double = values.Getf3dbItem(i) / 1000
 
-                str &= "  " & bw_Hz.ToString("f2") &
+                str &= "  " & bw_kHz.ToString("f2") &
                        " (BWSEL_REG = " & values.GetkItem(i).ToString &
                        ")" &
                        vbCrLf
@@ -114,10 +114,10 @@ Public Class Glue
             ' register value.
             For i As Integer = values.Count - 1 To 0 Step -1
 
-                Dim bw_Hz As Double = values.Getf3dbItem(i) / 1000
+                Dim bw_kHz As Double = values.Getf3dbItem(i) / 1000
 
-                str &= "  " & bw_Hz.ToString("f2") &
-                       " (BWSEL = " & (New String(values.GetBwselPinItem(i).ToCharArray())) &
+                str &= "  " & bw_kHz.ToString("f2") &
+                       " (BWSEL = " & values.GetBwselPinItem(i) &
                        ")" &
                        vbCrLf
 
@@ -440,10 +440,10 @@ Public Class Glue
     End Function
 
     ''' <summary>
-    ''' num is in Hz. Long / Long gives a Double in VB, so nothing is truncated. For example, CKIN 1
+    ''' freqHz is in Hz. Long / Long gives a Double in VB, so nothing is truncated. For example, CKIN 1
     ''' at 19440000 prints "  CKIN1: 19.440000".
     ''' </summary>
-    Private Shared Function WriteMHz(ByVal isinput As Boolean, ByVal order As Integer, ByVal num As Long) As String
+    Private Shared Function WriteMHz(ByVal isinput As Boolean, ByVal order As Integer, ByVal freqHz As Long) As String
         Dim arr As String()
         If isinput = True Then
 
@@ -451,7 +451,7 @@ Public Class Glue
                 "  CKIN",
                 order.ToString(),
                 ": ",
-                (num / 1000000).ToString("f6"),
+                (freqHz / 1000000).ToString("f6"),
                 vbCrLf
             }
 
@@ -463,7 +463,7 @@ Public Class Glue
                 "  CKOUT",
                 order.ToString(),
                 ": ",
-                (num / 1000000).ToString("f6"),
+                (freqHz / 1000000).ToString("f6"),
                 vbCrLf
             }
 
@@ -477,7 +477,7 @@ Public Class Glue
         ' Both operands are converted to Double, giving seconds per step. For example, N1_HS = 5
         ' and fosc = 5,000,000,000 Hz give 1e-9 s, printed as "1.0000 ns". A zero fosc gives
         ' infinity rather than an exception, since this is Double division.
-        Dim poResolution As Double = CType(N1_HS, Double) / CType(fosc, Double)
+        Dim poResolution As Double = N1_HS / fosc
 
         Dim arr As String() = {
             "Phase Offset Resolution for Independent Skew: ",
@@ -536,10 +536,9 @@ Public Class Glue
 
     Public Function CheckDeviceControl() As Boolean
 
-        Dim temp As Boolean
-        ' This local shadows the dut field. It opens its own low-level connection by serial
-        ' number, so the field's state is not touched.
-        Dim dut As PrecisionClock.PrecisionClkLowLevel
+        ' This opens its own low-level connection by serial number, so the dut field's state is
+        ' not touched.
+        Dim lowLevel As PrecisionClock.PrecisionClkLowLevel
 
 
         ' Check that we do have registers on this part.
@@ -552,25 +551,25 @@ Public Class Glue
             Return True
 
         End If
-        dut = New PrecisionClock.PrecisionClkLowLevel
-        Dim countNonZeroBytes As Integer = 0
-        Dim countNonOneBytes As Integer = 0
+        lowLevel = New PrecisionClock.PrecisionClkLowLevel
+        Dim countZeroBytes As Integer = 0
+        Dim countAllOnesBytes As Integer = 0
         Try
-            dut.Open(serialNumber)
+            lowLevel.Open(serialNumber)
 
             For addr As Integer = 0 To 255
 
-                dut.SetAddress(addr)
+                lowLevel.SetAddress(addr)
 
-                Select Case dut.Read()
+                Select Case lowLevel.Read()
 
                     Case 0
 
-                        countNonZeroBytes += 1
+                        countZeroBytes += 1
 
                     Case 255
 
-                        countNonOneBytes += 1
+                        countAllOnesBytes += 1
 
                 End Select
 
@@ -578,9 +577,9 @@ Public Class Glue
 
 
             ' Out of the 256 addresses read, 255 or more reads of 0 counts as no device, so a
-            ' single differing byte is enough to pass. countNonZeroBytes is incremented for each
+            ' single differing byte is enough to pass. countZeroBytes is incremented for each
             ' read of 0.
-            If countNonZeroBytes >= 255 Then
+            If countZeroBytes >= 255 Then
 
                 RaiseEvent CreatedErrorMsg("Cannot access the clock device.", New MCUInterface.CommunicationException("The device is returning all zeros when it was being read. Check that the device is connected correctly and powered on."))
 
@@ -589,7 +588,7 @@ Public Class Glue
             End If
 
             ' The same rule applies to reads of 255.
-            If countNonOneBytes >= 255 Then
+            If countAllOnesBytes >= 255 Then
 
                 RaiseEvent CreatedErrorMsg("Cannot access the clock device.", New MCUInterface.CommunicationException("The device is returning all ones when it was being read. Check that the device is connected correctly and powered on."))
 
@@ -602,14 +601,13 @@ Public Class Glue
 
             RaiseEvent CreatedErrorMsg("Cannot verify the actual clock device.", ex)
 
-            temp = False
         Finally
             ' Close is called on every path, including the early Returns above.
-            dut.Close()
+            lowLevel.Close()
         End Try
 
-        ' This is reached only after the Catch, so temp is False here.
-        Return temp
+        ' This is reached only after the Catch.
+        Return False
     End Function
 
     ''' <summary>
@@ -1219,11 +1217,11 @@ Public Class Glue
         Try
 
             If enable Then
-                Me.WriteSettingPin("cs0_output_enable", CStr(1), True)
-                Me.WriteSettingPin("cs1_output_enable", CStr(1), True)
+                Me.WriteSettingPin("cs0_output_enable", "1", True)
+                Me.WriteSettingPin("cs1_output_enable", "1", True)
             Else
-                Me.WriteSettingPin("cs0_output_enable", CStr(0), True)
-                Me.WriteSettingPin("cs1_output_enable", CStr(0), True)
+                Me.WriteSettingPin("cs0_output_enable", "0", True)
+                Me.WriteSettingPin("cs1_output_enable", "0", True)
             End If
 
             ' WriteSettingPin is called with True, so a failed pin write is reported through
@@ -1523,8 +1521,6 @@ Public Class Glue
 
         Get
 
-            Dim regVal As Boolean = False
-
             ' Register-based chips read the flag through dut and pin-only chips through dutPin.
             ' Si5340_41 and unlisted types return False without any device access.
             Select Case Me.chipType
@@ -1568,7 +1564,7 @@ Public Class Glue
 
                 Case ChipTypeOption.Si5340_41
 
-                    Return regVal
+                    Return False
 
                 Case ChipTypeOption.Si5379
 
@@ -1584,7 +1580,7 @@ Public Class Glue
 
                 Case Else
 
-                    Return regVal
+                    Return False
 
             End Select
 
@@ -1595,8 +1591,6 @@ Public Class Glue
     Public ReadOnly Property IsNarrowband() As Boolean
 
         Get
-
-            Dim regVal As Boolean = False
 
             ' Same routing as IsFsyncEnabled: Si5340_41 and unlisted types return False.
             Select Case Me.chipType
@@ -1640,7 +1634,7 @@ Public Class Glue
 
                 Case ChipTypeOption.Si5340_41
 
-                    Return regVal
+                    Return False
 
                 Case ChipTypeOption.Si5379
 
@@ -1656,7 +1650,7 @@ Public Class Glue
 
                 Case Else
 
-                    Return regVal
+                    Return False
 
             End Select
 
@@ -1698,9 +1692,9 @@ Public Class Glue
 
         ' This needs hasRegisters from Open and planAnswer from GetFreqPlanFromDevice. Si5379 gets
         ' no phase offset line.
-        Dim var As Boolean = Me.hasRegisters And (Me.chipType <> ChipTypeOption.Si5379)
+        Dim showPhaseOffset As Boolean = Me.hasRegisters And (Me.chipType <> ChipTypeOption.Si5379)
 
-        If var = True Then
+        If showPhaseOffset = True Then
             Return Glue.WritePhaseOffsetResolution(Me.planAnswer.N1_HS, Me.planAnswer.fosc)
         Else
             Return ""
