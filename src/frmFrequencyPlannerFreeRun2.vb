@@ -396,18 +396,16 @@ Public Class frmFrequencyPlannerFreeRun2
     rtbAnswer.Text &= Glue.WritePhaseOffsetResolution( _
                       _planAnswer.N1_HS, _
                       _planAnswer.fosc)
-    Dim r1 As String
     ' foutActual is in Hz, e.g. 155520000 is shown as 155.520000 MHz. foutError is already in ppm.
-    r1 = "Free Run Mode Details: " & _
+    _freeRunModeDetails = "Free Run Mode Details: " & _
                       vbCrLf & _
-         "  Actual CKOUT1 while in Free Run: " & (CType(fo.foutActual / 1.0E+06, Double)).ToString("f6") & " MHz" & _
+         "  Actual CKOUT1 while in Free Run: " & (fo.foutActual / 1.0E+06).ToString("f6") & " MHz" & _
                       vbCrLf & _
          "  Error between Actual and Desired CKOUT1: " & fo.foutError.ToString("f6") & " ppm" & vbCrLf & _
          "  Actual CKOUT1/XA-XB Frequency Ratio: " & fo.ratio.ToString("f6") & vbCrLf & vbCrLf
 
     ' Every other Next step clears this field. FreeRunAnswerDetailsString is therefore non-empty
     ' only after the results step has been reached.
-    _freeRunModeDetails = r1
     rtbAnswer.Text += _freeRunModeDetails
     MakePanelVisible(PanelOption.Results)
   End Sub
@@ -464,7 +462,7 @@ Public Class frmFrequencyPlannerFreeRun2
     End If
   End Sub
 
-  Private Sub frmFrequencyPlanner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub frmFrequencyPlannerFreeRun2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     'Puts a variable in the window caption that indicates what chip this is for
     Me.Text = FORM_TITLE & " for " & _chipType.ToString()
@@ -489,19 +487,19 @@ Public Class frmFrequencyPlannerFreeRun2
   ''' lets callers check every clock without knowing the count.
   ''' </summary>
   Private Function HandleError(ByVal errStr As String, _
-                               ByVal t As FrequencyPlanner.Status, _
+                               ByVal rangeStatus As FrequencyPlanner.Status, _
                                ByVal order As Integer, _
                                ByVal isInput As Boolean) As String
     If isInput Then
-      If order > nudCountInput.Value OrElse t.isFine Then
+      If order > nudCountInput.Value OrElse rangeStatus.isFine Then
         Return errStr
       End If
-      Return errStr & vbCrLf & "CKIN" & order.ToString & ": " & t.Feedback
+      Return errStr & vbCrLf & "CKIN" & order.ToString & ": " & rangeStatus.Feedback
     Else
-      If order > nudCountOutput.Value OrElse t.isFine Then
+      If order > nudCountOutput.Value OrElse rangeStatus.isFine Then
         Return errStr
       End If
-      Return errStr & vbCrLf & "CKOUT" & order.ToString & ": " & t.Feedback
+      Return errStr & vbCrLf & "CKOUT" & order.ToString & ": " & rangeStatus.Feedback
     End If
   End Function
 

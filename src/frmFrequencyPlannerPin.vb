@@ -31,7 +31,7 @@ Public Class frmFrequencyPlannerPin
 
     End Sub
 
-    Private Sub frmFrequencyPlanner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFrequencyPlannerPin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         rtbAnswer.Text = ""
         Me.Text = FORM_TITLE & " for " & _chipType.ToString

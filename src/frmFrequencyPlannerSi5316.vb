@@ -24,7 +24,7 @@ Public Class frmFrequencyPlannerSi5316
     ''' <summary>
     ''' Serves both Cancel buttons, one on each page.
     ''' </summary>
-    Private Sub btnCancel2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel1.Click, btnCancel2.Click
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel1.Click, btnCancel2.Click
         'close
         DialogResult = DialogResult.Cancel
         Close()
@@ -39,11 +39,11 @@ Public Class frmFrequencyPlannerSi5316
             ' nudFin is in MHz with six decimals, so this gives whole hertz, e.g. 19.44 MHz
             ' becomes 19440000.
             _answer = fp.FindSolution(CLng(nudFin.Value * 1000000D))
-            _bwAnswer = New LoopBandwidth(1).CalculateBandwidths(_answer)
-            rtbResults.Text = _answer.ToString() + Glue.CreateLoopBWAnswer(1, _bwAnswer)
+            _bwAnswer = New LoopBandwidth(PrecisionClock.ChipTypeOption.Si5316).CalculateBandwidths(_answer)
+            rtbResults.Text = _answer.ToString() + Glue.CreateLoopBWAnswer(PrecisionClock.ChipTypeOption.Si5316, _bwAnswer)
 
             'calc lock range
-            Dim lr As LockRange = New LockRange(1)
+            Dim lr As LockRange = New LockRange(PrecisionClock.ChipTypeOption.Si5316)
             rtbResults.Text &= lr.FindRange(_answer).ToString()
         Catch ex As Exception
             rtbResults.Text = "No frequency plan was found for the provided input frequency of " + nudFin.Value.ToString + "." + vbCrLf + vbCrLf + "The valid frequency ranges are about +\-15% around 19.44MHz, 38.88MHz, 77.76MHz, 155.52MHz, 311.04MHz, and 622.08MHz. Try one of the other Any-Rate Precision Clock devices for more frequency plan flexibilty."

@@ -1,7 +1,7 @@
 Namespace PrecisionClock
 
     ''' <summary>
-    ''' The clock chips the program plans for. Si5316 is 1: its planner passes the number.
+    ''' The clock chips the program plans for.
     ''' </summary>
     Public Enum ChipTypeOption
         Si5316 = 1
