@@ -2,7 +2,6 @@ Imports PrecisionClock
 Imports FrequencyPlanner
 
 Partial Public Class frmFrequencyPlannerInexact2
-    Inherits System.Windows.Forms.Form
 
 #Region "Form Control"
     Private Sub btnNextPlans_Click( _
@@ -39,9 +38,9 @@ Partial Public Class frmFrequencyPlannerInexact2
         CtlN31.N3 = _answers.Item(_selected).N31
 
         ' Example: a 19.44 MHz input with f3 = 2 MHz gives 9.72, which rounds to N3 = 10.
-        If nudCountInput.Value > 1 Then CtlN32.N3 = SetN3(CtlRatioIn2.OutputFrequencyHz, _answers.Item(_selected).f3)
-        CtlN33.N3 = SetN3(CtlRatioIn3.OutputFrequencyHz, _answers.Item(_selected).f3)
-        CtlN34.N3 = SetN3(CtlRatioIn4.OutputFrequencyHz, _answers.Item(_selected).f3)
+        If nudCountInput.Value > 1 Then CtlN32.N3 = CalculateN3(CtlRatioIn2.OutputFrequencyHz, _answers.Item(_selected).f3)
+        CtlN33.N3 = CalculateN3(CtlRatioIn3.OutputFrequencyHz, _answers.Item(_selected).f3)
+        CtlN34.N3 = CalculateN3(CtlRatioIn4.OutputFrequencyHz, _answers.Item(_selected).f3)
 
         CtlN31.F3_Hz = _answers.Item(_selected).f3
         CtlN32.F3_Hz = _answers.Item(_selected).f3
@@ -126,7 +125,7 @@ Partial Public Class frmFrequencyPlannerInexact2
         End If
 
     End Sub
-    Private Sub CtlRatioOut1_ChangedOutputFrequencyValue() Handles ctlFreqs.ChangedOutputFrequencyValue
+    Private Sub ctlFreqs_ChangedOutputFrequencyValue() Handles ctlFreqs.ChangedOutputFrequencyValue
         CtlRatioOut2.InputFrequencyHz = ctlFreqs.OutputFrequencyHz
         CtlRatioOut3.InputFrequencyHz = ctlFreqs.OutputFrequencyHz
         CtlRatioOut4.InputFrequencyHz = ctlFreqs.OutputFrequencyHz
@@ -149,7 +148,7 @@ Partial Public Class frmFrequencyPlannerInexact2
             CtlRatioOut5.InputFrequencyHz = ctlFreqs.OutputFrequencyHz
         End If
     End Sub
-    Private Sub frmFrequencyPlanner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFrequencyPlannerInexact2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "DSPLLsim: Frequency Planner for " & _chipType.ToString
 
         cbxEnableUniqueFosc.Visible = False
@@ -194,16 +193,16 @@ Partial Public Class frmFrequencyPlannerInexact2
     ''' Adds one line such as "CKOUT3: &lt;feedback&gt;" only for channels within the active count
     ''' whose status is not fine. Otherwise errStr is returned unchanged.
     ''' </summary>
-    Private Function HandleError(ByVal errStr As String, ByVal t As Status, ByVal order As Integer, ByVal isInput As Boolean) As String
+    Private Function HandleError(ByVal errStr As String, ByVal rangeStatus As Status, ByVal order As Integer, ByVal isInput As Boolean) As String
         If Not isInput Then
-            If order <= nudCountOutput.Value AndAlso Not t.isFine Then
-                Return errStr & vbCrLf & "CKOUT" & order.ToString & ": " & t.Feedback
+            If order <= nudCountOutput.Value AndAlso Not rangeStatus.isFine Then
+                Return errStr & vbCrLf & "CKOUT" & order.ToString & ": " & rangeStatus.Feedback
             Else
                 Return errStr
             End If
         Else
-            If order <= nudCountInput.Value AndAlso Not t.isFine Then
-                Return errStr & vbCrLf & "CKIN" & order.ToString & ": " & t.Feedback
+            If order <= nudCountInput.Value AndAlso Not rangeStatus.isFine Then
+                Return errStr & vbCrLf & "CKIN" & order.ToString & ": " & rangeStatus.Feedback
             Else
                 Return errStr
             End If
@@ -308,14 +307,12 @@ Partial Public Class frmFrequencyPlannerInexact2
         End Select
     End Sub
     Private Sub RunInexactMode()
-        Dim ff As New FrequencyPlanInexact
-        Dim p As FrequencyPlanListInexact
+        Dim planner As New FrequencyPlanInexact
+        Dim plans As FrequencyPlanListInexact
         Dim data() As Object
-        Dim t As DataTable
+        Dim table As DataTable
         Dim i As Integer
-        Dim j As Integer
         Dim max As Integer
-        Dim tempDouble As Double
 
         ' These limits are set through the class name, so they stay in force for later searches
         ' until changed here.
@@ -323,12 +320,12 @@ Partial Public Class frmFrequencyPlannerInexact2
         ' The control is in kHz and the limit in Hz. For example, 2.5 kHz becomes 2500.
         FrequencyPlanInexact.MINIMUM_F3_LIMIT_HZ = CLng(nudMinimumF3.Value * 1000)
 
-        p = ff.GetFrequencyPlans(ctlFreqs.InputFrequencyHz, ctlFreqs.RatioNumerator, ctlFreqs.RatioDenominator)
+        plans = planner.GetFrequencyPlans(ctlFreqs.InputFrequencyHz, ctlFreqs.RatioNumerator, ctlFreqs.RatioDenominator)
 
         If cbxEnableUniqueFosc.Checked Then
-            _answers = ff.GetUniqueFoscValues(p)
+            _answers = planner.GetUniqueFoscValues(plans)
         Else
-            _answers = p
+            _answers = plans
         End If
 
         ' The grid is unbound first so an empty search does not leave the previous plans on
@@ -347,37 +344,34 @@ Partial Public Class frmFrequencyPlannerInexact2
         Else
             ' Seven slots, one per column added below, filled in column order.
             ReDim data(6)
-            t = New DataTable()
-            t.Columns.Add("Row Number", GetType(String))
-            t.Columns.Add("Actual CKOUT1 (MHz)", GetType(String))
-            t.Columns.Add("Error (PPM)", GetType(String))
-            t.Columns.Add("f3 (kHz)", GetType(String))
-            t.Columns.Add("N1", GetType(String))
-            t.Columns.Add("N2", GetType(String))
-            t.Columns.Add("N3", GetType(String))
+            table = New DataTable()
+            table.Columns.Add("Row Number", GetType(String))
+            table.Columns.Add("Actual CKOUT1 (MHz)", GetType(String))
+            table.Columns.Add("Error (PPM)", GetType(String))
+            table.Columns.Add("f3 (kHz)", GetType(String))
+            table.Columns.Add("N1", GetType(String))
+            table.Columns.Add("N2", GetType(String))
+            table.Columns.Add("N3", GetType(String))
 
             max = _answers.Count - 1
             i = 0
             Do While i <= max
 
-                j = i + 1
-                data(0) = j.ToString.PadLeft(6, " ")
+                data(0) = (i + 1).ToString.PadLeft(6, " ")
                 ' Example: foutActual 155520000 Hz is shown as "155.520000" MHz, and f3 19440 Hz
                 ' as "19.440" kHz. Cells are padded strings so the grid columns line up.
-                tempDouble = _answers.Item(i).foutActual / 1000000
-                data(1) = tempDouble.ToString("f6").PadLeft(12, " ")
+                data(1) = (_answers.Item(i).foutActual / 1000000).ToString("f6").PadLeft(12, " ")
                 data(2) = _answers.Item(i).foutError.ToString("f6").PadLeft(10, " ")
-                tempDouble = _answers.Item(i).f3 / 1000
-                data(3) = tempDouble.ToString("f3").PadLeft(9, " ")
+                data(3) = (_answers.Item(i).f3 / 1000).ToString("f3").PadLeft(9, " ")
                 data(4) = _answers.Item(i).N1.ToString.PadLeft(7, " ")
                 data(5) = _answers.Item(i).N2.ToString.PadLeft(9, " ")
                 ' The N3 column shows N31, the CKIN1 divider.
                 data(6) = _answers.Item(i).N31.ToString.PadLeft(7, " ")
-                t.Rows.Add(data)
+                table.Rows.Add(data)
                 i += 1
             Loop
 
-            dgPlans.DataSource = t
+            dgPlans.DataSource = table
 
             ' The desired frequency is read from the first plan only.
             lblDesiredOutput.Text = "Desired CKOUT1: " & (_answers.Item(0).foutUser / 1000000).ToString("f6") & " MHz"
@@ -399,7 +393,7 @@ Partial Public Class frmFrequencyPlannerInexact2
     ''' Math.Round rounds halves to even, so 2.5 becomes 2. An f3 of zero throws
     ''' DivideByZeroException.
     ''' </summary>
-    Private Function SetN3(ByVal fout As Decimal, ByVal f3 As Decimal) As Decimal
+    Private Function CalculateN3(ByVal fout As Decimal, ByVal f3 As Decimal) As Decimal
         Dim v As Long = CLng(Math.Round(fout / f3))
         If v < 1 Then
             Return 1
@@ -423,9 +417,9 @@ Partial Public Class frmFrequencyPlannerInexact2
         lblPartNumber.Visible = True
 
         'Calculate the vco limits based in input and output counter settings.
-        Dim y As New LockRange(_chipType)
+        Dim lr As New LockRange(_chipType)
         ' The plan answer above replaces the text, so these appends do not pile up across calls.
-        rtbAnswer.Text &= y.FindRange(CInt(nudCountInput.Value), CInt(nudCountOutput.Value), _planAnswer).ToString()
+        rtbAnswer.Text &= lr.FindRange(CInt(nudCountInput.Value), CInt(nudCountOutput.Value), _planAnswer)
 
         'Write the loop Bandwidth information
         rtbAnswer.Text &= CreateLoopBWAnswer(_chipType, _planAnswerBW)

@@ -3,7 +3,6 @@ Imports PrecisionClock.PhaseLockedLoopControl
 Imports FrequencyPlanner
 
 Partial Public Class frmFrequencyPlannerInexact2
-    Inherits System.Windows.Forms.Form
 
     Public Sub New()
         Me.InitializeComponent()
@@ -355,11 +354,11 @@ Partial Public Class frmFrequencyPlannerInexact2
             Exit Sub
         End If
 
-        Dim strN2 As String = ""
-        Dim strNC1 As String = ""
-        Dim strNC2 As String = ""
-        Dim strNC3 As String = ""
-        Dim strNC4 As String = ""
+        Dim strCkout1 As String = ""
+        Dim strCkout2 As String = ""
+        Dim strCkout3 As String = ""
+        Dim strCkout4 As String = ""
+        Dim strCkout5 As String = ""
 
         ' A fresh plan object is built so values from an earlier visit to Results do not carry
         ' over.
@@ -371,25 +370,25 @@ Partial Public Class frmFrequencyPlannerInexact2
         Current = _answers.Item(_selected)
 
         ' Create Input Ratios
-        Dim ratios As New RatioList(False)
+        Dim inputRatios As New RatioList(False)
         ' Input ratios are taken against the chosen plan's CKIN1, and output ratios against its
         ' actual CKOUT1, not the requested value. The summary therefore reflects the frequencies
         ' the plan really produces.
-        ratios.SetRatio(2, New Ratio(Me.CtlN32.CKIN_Hz, Current.fin))
-        ratios.SetRatio(3, New Ratio(Me.CtlN33.CKIN_Hz, Current.fin))
-        ratios.SetRatio(4, New Ratio(Me.CtlN34.CKIN_Hz, Current.fin))
-        ratios.ReduceAll()
+        inputRatios.SetRatio(2, New Ratio(Me.CtlN32.CKIN_Hz, Current.fin))
+        inputRatios.SetRatio(3, New Ratio(Me.CtlN33.CKIN_Hz, Current.fin))
+        inputRatios.SetRatio(4, New Ratio(Me.CtlN34.CKIN_Hz, Current.fin))
+        inputRatios.ReduceAll()
 
-        Dim ratios2 As New RatioList(True)
-        ratios2.SetRatio(2, New Ratio(Me.CtlNC2LS.OutputClockFrequencyHz, Current.foutActual))
-        ratios2.SetRatio(3, New Ratio(Me.CtlNC3LS.OutputClockFrequencyHz, Current.foutActual))
-        ratios2.SetRatio(4, New Ratio(Me.CtlNC4LS.OutputClockFrequencyHz, Current.foutActual))
-        ratios2.SetRatio(5, New Ratio(Me.CtlNC5LS.OutputClockFrequencyHz, Current.foutActual))
-        ratios2.ReduceAll()
+        Dim outputRatios As New RatioList(True)
+        outputRatios.SetRatio(2, New Ratio(Me.CtlNC2LS.OutputClockFrequencyHz, Current.foutActual))
+        outputRatios.SetRatio(3, New Ratio(Me.CtlNC3LS.OutputClockFrequencyHz, Current.foutActual))
+        outputRatios.SetRatio(4, New Ratio(Me.CtlNC4LS.OutputClockFrequencyHz, Current.foutActual))
+        outputRatios.SetRatio(5, New Ratio(Me.CtlNC5LS.OutputClockFrequencyHz, Current.foutActual))
+        outputRatios.ReduceAll()
 
         With _planAnswer
-            .inputRatios = ratios.Clone
-            .outputRatios = ratios2.Clone
+            .inputRatios = inputRatios.Clone
+            .outputRatios = outputRatios.Clone
 
             .denominator = Current.denominator
             .f3 = Current.f3
@@ -443,40 +442,40 @@ Partial Public Class frmFrequencyPlannerInexact2
         If Not Me.nudCountOutput.Value < 1 Then
             ' CKOUT1 relative to CKIN1 is N2 over N1 times N31. For example, N2 = 1000, N1 = 10
             ' and N31 = 4 give 1000/40, which reduces to 25/1.
-            Dim ratio2to1 As New Ratio(_planAnswer.N2, _planAnswer.N1 * _planAnswer.N31)
-            Call ratio2to1.Reduce()
-            strN2 = "    CKOUT1 to CKIN1: " & ratio2to1.ToString & ControlChars.CrLf
+            Dim ckout1ToCkin1 As New Ratio(_planAnswer.N2, _planAnswer.N1 * _planAnswer.N31)
+            Call ckout1ToCkin1.Reduce()
+            strCkout1 = "    CKOUT1 to CKIN1: " & ckout1ToCkin1.ToString & ControlChars.CrLf
         End If
 
         If Not Me.nudCountOutput.Value < 2 Then
             ' All outputs share N1_HS, so the ratio of two outputs is the inverse of their
             ' low-speed dividers. For example, NC1_LS = 4 and NC2_LS = 8 give CKOUT2 to CKOUT1 =
             ' 1/2.
-            Dim ratio3to2 As New Ratio(_planAnswer.NC1_LS, _planAnswer.NC2_LS)
-            Call ratio3to2.Reduce()
-            strNC1 = "    CKOUT2 to CKOUT1: " & ratio3to2.ToString & ControlChars.CrLf
+            Dim ckout2ToCkout1 As New Ratio(_planAnswer.NC1_LS, _planAnswer.NC2_LS)
+            Call ckout2ToCkout1.Reduce()
+            strCkout2 = "    CKOUT2 to CKOUT1: " & ckout2ToCkout1.ToString & ControlChars.CrLf
         End If
 
         If Not Me.nudCountOutput.Value < 3 Then
-            Dim ratio4to2 As New Ratio(_planAnswer.NC1_LS, _planAnswer.NC3_LS)
-            Call ratio4to2.Reduce()
-            strNC2 = "    CKOUT3 to CKOUT1: " & ratio4to2.ToString & ControlChars.CrLf
+            Dim ckout3ToCkout1 As New Ratio(_planAnswer.NC1_LS, _planAnswer.NC3_LS)
+            Call ckout3ToCkout1.Reduce()
+            strCkout3 = "    CKOUT3 to CKOUT1: " & ckout3ToCkout1.ToString & ControlChars.CrLf
         End If
 
         If Not Me.nudCountOutput.Value < 4 Then
-            Dim ratio5to2 As New Ratio(_planAnswer.NC1_LS, _planAnswer.NC4_LS)
-            Call ratio5to2.Reduce()
-            strNC3 = "    CKOUT4 to CKOUT1: " & ratio5to2.ToString & ControlChars.CrLf
+            Dim ckout4ToCkout1 As New Ratio(_planAnswer.NC1_LS, _planAnswer.NC4_LS)
+            Call ckout4ToCkout1.Reduce()
+            strCkout4 = "    CKOUT4 to CKOUT1: " & ckout4ToCkout1.ToString & ControlChars.CrLf
         End If
 
         If Me.nudCountOutput.Value = 5 Then
-            Dim ratio6to2 As New Ratio(_planAnswer.NC1_LS, _planAnswer.NC5_LS)
-            Call ratio6to2.Reduce()
-            strNC4 = "    CKOUT5 to CKOUT1: " & ratio6to2.ToString & ControlChars.CrLf
+            Dim ckout5ToCkout1 As New Ratio(_planAnswer.NC1_LS, _planAnswer.NC5_LS)
+            Call ckout5ToCkout1.Reduce()
+            strCkout5 = "    CKOUT5 to CKOUT1: " & ckout5ToCkout1.ToString & ControlChars.CrLf
         End If
 
         _inexactModeDetails = _inexactModeDetails & _
-            "  Actual Output Clock Multiplication Ratios " & ControlChars.CrLf & strN2 & strNC1 & strNC2 & strNC3 & strNC4
+            "  Actual Output Clock Multiplication Ratios " & ControlChars.CrLf & strCkout1 & strCkout2 & strCkout3 & strCkout4 & strCkout5
 
 
         Me.rtbAnswer.Text &= _inexactModeDetails
@@ -575,16 +574,10 @@ Partial Public Class frmFrequencyPlannerInexact2
                     Me.btnOk.Enabled = False
                     If chipRange.UseNarrowband Then
                         rtbAnswer.Text = "No answer is available for the provided inputs. " & ControlChars.NewLine & ControlChars.NewLine & _
-                                                                       "The most common cause of not being able to find a solution is that all potential solutions would require an F3 that is below 2 kHz.  F3 is defined to be the frequency at the phase comparator and it is equal to the input clock frequency divided by the N3 divider.  " & _
-                                                                       "If the output-to-input frequency ratio is comprised of large mutually prime numbers, F3 is forced to be low in value. The lower bound for F3 is 2 kHz, so DSPLLsim will not list any solutions with F3 less than 2 kHz." & ControlChars.NewLine & ControlChars.NewLine & _
-                                                                       "Another potential issue is that the frequency resolution of CKIN is limited to 1 Hz.  Entering an input frequency to with more than 1 Hz resolution will cause DSPLLsim to not find a solution.  " & _
-                                                                       "This can be avoided by rounding the entered value of CKIN to within 1 Hz, while keeping the exact desired input to output frequency ratio.  Note that there is no loss of precision or accuracy using this technique."
+                                                                       NO_PLAN_MSG & ControlChars.NewLine & ControlChars.NewLine & NO_PLAN_MSG2
                     Else
                         rtbAnswer.Text = "No answer is available for the provided inputs. " & ControlChars.NewLine & ControlChars.NewLine & _
-                                                                        "The most common cause of not being able to find a solution is that all potential solutions would require an f3 that is below 10 MHz.  f3 is defined to be the frequency at the phase comparator and it is equal to the input clock frequency divided by the N3 divider.  " & _
-                                                                        "If the output-to-input frequency ratio is comprised of large mutually prime numbers, f3 is forced to be low in value. For wideband parts, the lower bound for f3 is 10 MHz; so DSPLLsim will not list any solutions with f3 less than 10 MHz." & ControlChars.NewLine & ControlChars.NewLine & _
-                                                                        "Another potential issue is that the frequency resolution of CKIN is limited to 1 Hz.  Entering an input frequency to with more than 1 Hz resolution will cause DSPLLsim to not find a solution.  " & _
-                                                                        "This can be avoided by rounding the entered value of CKIN to within 1 Hz, while keeping the exact desired input to output frequency ratio.  Note that there is no loss of precision or accuracy using this technique."
+                                                                        NO_PLAN_MSG_WB & ControlChars.NewLine & ControlChars.NewLine & NO_PLAN_MSG2_WB
                     End If
                     MakePanelVisible(PanelOption.Results)
                     ' Marked as exact mode even though no plan exists, so Back from the failure

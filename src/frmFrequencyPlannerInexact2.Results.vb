@@ -1,6 +1,5 @@
 Imports FrequencyPlanner
 Partial Public Class frmFrequencyPlannerInexact2
-    Inherits System.Windows.Forms.Form
 
     Public ReadOnly Property PlanAnswer As FrequencyPlanValuesM
         Get

@@ -3,7 +3,6 @@ Imports EVB = PrecisionClockEVB.ClockAPI
 Imports System.Windows.Forms
 
 Partial Public Class frmFrequencyPlannerInexact2
-    Inherits System.Windows.Forms.Form
 
     Private Const FORM_TITLE As String = "DSPLLsim: Frequency Planner"
     Private Const HINT As String = "Note: These are ratios of integers and are exact."
