@@ -205,11 +205,10 @@ Public Class frmMain
             Dim pins As Dictionary(Of String, pinDescriptionType) = ChipDescriptions.Pins(Me.ChipType)
             For Each name As String In {"FRQSEL3", "FRQSEL2", "FRQSEL1", "FRQSEL0", "FRQTBL", "BWSEL1", "BWSEL0"}
                 If Not pins.ContainsKey(name) Then Continue For
-                Dim pin As String = name
                 Dim combo As New ctlComboBoxIndexByString()
-                board.LoadControlPin(pin, combo)
-                AddHandler combo.SelectedIndexChangedEvent, Sub() Me.WriteSettingPin(pin, combo.SelectedString)
-                Me.AddControl(_pinControls, pin, combo)
+                board.LoadControlPin(name, combo)
+                AddHandler combo.SelectedIndexChangedEvent, Sub() Me.WriteSettingPin(name, combo.SelectedString)
+                Me.AddControl(_pinControls, name, combo)
             Next
         End If
         Dim reset As New LEDControl() With {.LEDType = LEDControl.LEDColorType.YellowGray}
