@@ -1,5 +1,3 @@
-Imports PrecisionClock
-
 ''' <summary>
 ''' The main window: choose a chip type, open one of the four planners for it, and see the plan
 ''' that the planner returns. Once a chip is connected (or opened offline on the driver's own

@@ -1,5 +1,3 @@
-Imports PrecisionClock
-
 Namespace ChipConfiguration
 
     ''' <summary>

@@ -1,5 +1,3 @@
-Imports FrequencyPlanner
-
 Namespace PrecisionClock
 
     ''' <summary>
