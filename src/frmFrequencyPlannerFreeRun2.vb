@@ -389,8 +389,8 @@ Public Class frmFrequencyPlannerFreeRun2
     lblPartNumber.Text = Glue.CreatePartNumber(_chipType, _planAnswer)
     lblPartNumber.Visible = True
     rtbAnswer.Text += Glue.CreateLoopBWAnswer(_chipType, _planAnswerBW)
-    Dim r As New FrequencyPlanner.LockRange(_chipType)
-    rtbAnswer.Text += r.FindRange(CType(nudCountInput.Value, Integer), _
+    Dim lr As New FrequencyPlanner.LockRange(_chipType)
+    rtbAnswer.Text += lr.FindRange(CType(nudCountInput.Value, Integer), _
                       CType(nudCountOutput.Value, Integer), _
                       _planAnswer).ToString()
     rtbAnswer.Text &= Glue.WritePhaseOffsetResolution( _
@@ -572,7 +572,7 @@ Public Class frmFrequencyPlannerFreeRun2
   End Sub
 
   Private Sub RunFreeRunMode()
-    Dim m As New FrequencyPlanner.FrequencyPlanFreeRun
+    Dim planner As New FrequencyPlanner.FrequencyPlanFreeRun
     Dim freerunRange As FrequencyPlanner.FrequencyPlanFreeRun.XAXBFreqBandType
 
     ' These are shared fields set through the class name. They must be assigned before
@@ -586,7 +586,7 @@ Public Class frmFrequencyPlannerFreeRun2
     If rbXAXBFreq.Checked Then
       ' MHz to Hz, e.g. 114.285 gives 114285000. CType to Long rounds rather than truncates, so a
       ' product like 114284999.9999 still gives the intended hertz value.
-      _answers = m.GetFrequencyPlans( _
+      _answers = planner.GetFrequencyPlans( _
         CType(CType(nudXAXBFreq.Value, Double) * 1000000, Long), _
         ctlFreqs.InputFrequencyHz, ctlFreqs.RatioNumerator, _
         ctlFreqs.RatioDenominator)
@@ -599,7 +599,7 @@ Public Class frmFrequencyPlannerFreeRun2
         Case 2 : freerunRange = FrequencyPlanner.FrequencyPlanFreeRun.XAXBFreqBandType.FREQ_BAND2
         Case 3 : freerunRange = FrequencyPlanner.FrequencyPlanFreeRun.XAXBFreqBandType.FREQ_BAND3
       End Select
-      _answers = m.GetFrequencyPlansXAXBRange(freerunRange, _
+      _answers = planner.GetFrequencyPlansXAXBRange(freerunRange, _
         ctlFreqs.InputFrequencyHz, ctlFreqs.RatioNumerator, _
         ctlFreqs.RatioDenominator)
     End If

@@ -419,7 +419,7 @@ Partial Public Class frmFrequencyPlannerInexact2
         'Calculate the vco limits based in input and output counter settings.
         Dim lr As New LockRange(_chipType)
         ' The plan answer above replaces the text, so these appends do not pile up across calls.
-        rtbAnswer.Text &= lr.FindRange(CInt(nudCountInput.Value), CInt(nudCountOutput.Value), _planAnswer)
+        rtbAnswer.Text &= lr.FindRange(CInt(nudCountInput.Value), CInt(nudCountOutput.Value), _planAnswer).ToString()
 
         'Write the loop Bandwidth information
         rtbAnswer.Text &= CreateLoopBWAnswer(_chipType, _planAnswerBW)
